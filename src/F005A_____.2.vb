@@ -1,0 +1,501 @@
+Imports System.Data.Odbc
+Imports System.Data.SqlClient
+Imports System.Data.OleDb
+Imports CrystalDecisions.Windows.Forms
+Imports CrystalDecisions.CrystalReports.Engine
+Imports System.Threading
+Partial Public Class F005A_會計傳票
+    Inherits System.Windows.Forms.Form
+
+    Dim IsChangeFlg As Boolean = False
+    Dim beEditFlag As Boolean = False
+    Dim beAddNewFlag As Boolean = False
+    Dim FAllowAddNew As Boolean = True
+    Dim FAllowEdit As Boolean = True
+    Dim FAllowPrint As Boolean = False
+    Dim fIsShowFindId As Boolean = False
+    Private Property FMainDa As New SqlDataAdapter                           '明細查詢
+    Private Property FDetilAd As New SqlDataAdapter                          '明細
+    Private Property FMainoledbDa As New OleDbDataAdapter                     '明細查詢
+    Private Property FDetilOledbAd As New OleDbDataAdapter                    '明細
+    Private Property FDs As New DataSet
+    '下列是本表單一定要設定的
+    Property ListSqlSTR As String
+    Property Ds As DataSet
+    Property MyID As String
+    Property beEdit As Boolean
+    Property beAddNew As Boolean
+    Property MyTableName As String
+    Property MyIDFieldName As String
+    Property StartFlage As Boolean
+    '函數
+    Function BeforeEdit() As Boolean
+        傳票年度T = Val(Strings.Left(MaskedTextBox1.Text.Trim(), 4))
+        ' An approved voucher can be edited only by the three supervisor names, and they must
+        ' still confirm.
+        If CheckBox1.Checked = True Then
+            If M001_StarModule.UserName = "總監督" Or M001_StarModule.UserName = "总监督" Or M001_StarModule.UserName = "admin" Then
+                If MsgBox(My.Resources.通常已經核准之傳票不可修改您確定仍然要修改嗎, vbYesNo) = vbNo Then
+                    Return False
+                End If
+            Else
+                MsgBox(My.Resources.已核准之傳票不可修改請洽總監督, MsgBoxStyle.OkOnly)
+                Return False
+            End If
+        Else
+            ' The year-closed check applies only to unapproved vouchers, and here only the
+            ' traditional-script supervisor name may override it.
+            If M001_StarModule.是否轉結(傳票年度T) = True Then
+                If M001_StarModule.UserName = "總監督" Then
+                    If MsgBox("本傳票之年度已經結轉，若修改已結轉之傳票該年度以及該年度以後的年度都需要重新結轉。" & vbCrLf &
+                              "您確定仍要修改嗎 ? ", vbYesNo) = vbNo Then
+                        Return False
+                    End If
+                Else
+                    MsgBox("本傳票之年度已經結轉，不可修改，若需修改請洽總監督。", MsgBoxStyle.OkOnly)
+                    Return False
+                End If
+            End If
+            ' The write permission is checked last, after both lock checks have passed.
+            If M001_StarModule.GetUserAdmission("會計傳票", "会计传票", "iWrite", True) = False Then
+                Return False
+            Else
+                Return True
+            End If
+        End If
+    End Function
+    Function BeforeAddNew() As Boolean
+        If M001_StarModule.GetUserAdmission("會計傳票", "会计传票", "iAddNew", True) = False Then
+            Return False
+        Else
+            Return True
+        End If
+    End Function
+    Function BeforeDelete() As Boolean
+        If M001_StarModule.GetUserAdmission("會計傳票", "会计传票", "iDelete", True) = False Then
+        Else
+            Return True
+        End If
+    End Function
+    Function BeforePrint() As Boolean
+        If M001_StarModule.GetUserAdmission("會計傳票", "会计传票", "iPrint", True) = False Then
+            Return False
+        Else
+            Return True
+        End If
+    End Function
+    Sub 申請()
+        If CheckBox1.Checked = True Then
+            If MsgBox(My.Resources.本筆傳票已經核准了是否再申請取消核准, vbYesNo) = vbNo Then
+                Exit Sub
+            End If
+            Dim mF004 As New F004_新增留言
+            mF004.TextBox1.Text = My.Resources.採購單號 & ": " & MyID & "需要修改，請取消核准。"
+            mF004.ShowDialog()
+        Else
+            Dim mF004 As New F004_新增留言
+            mF004.TextBox1.Text = My.Resources.會計傳票 & ": " & MyID & "已經建立， 等待您的核准?"
+            mF004.ShowDialog()
+            Dim SqlCommandStr As String
+            SqlCommandStr = "Update D010_PurchaseManagement_Main SET PurchaseCondition='" & My.Resources.待核准 & "' WHERE PurchaseNo='" & SqlQuote(MyID) & "'"
+            SqlCommandFun(SqlCommandStr)
+        End If
+    End Sub
+
+#Region "Key Press"
+
+#End Region
+    Function 重新整理() As Boolean
+        If StartFlage = True Then : Exit Function : End If
+        Dim SqlStr As String = ""
+        Dim SortStr As String
+        Dim DateStart As String
+        Dim DateEnd As String
+        ' Both dates become eight-digit yyyyMMdd numbers and go into the SQL unquoted, so
+        ' SubpoenaDate is compared as a number, inclusive at both ends.
+        DateStart = Format(DateTimePicker1.Value, "yyyyMMdd")
+        DateEnd = Format(DateTimePicker2.Value, "yyyyMMdd")
+        SqlStr = ""
+        Select Case ComboBox1.Text.ToString
+            Case "傳票編號", "传票编号"
+                SortStr = " ORDER BY SubpoenaNo"
+            Case "傳票日期", "传票日期"
+                SortStr = " ORDER BY SubpoenaDate"
+            Case "備註", "备注"
+                SortStr = " ORDER BY Explain"
+            Case Else
+                SortStr = " ORDER BY SubpoenaNo"
+        End Select
+        ListSqlSTR = "select D004_Subpoena_Main.* from D004_Subpoena_Main WHERE  (SubpoenaDate>=" & DateStart & " AND SubpoenaDate <=" & DateEnd & ") " & SqlStr
+        S001_Load載入清單(ListSqlSTR)
+        Return True
+    End Function
+    Function 明細查詢() As Boolean
+        If StartFlage = True Then : Exit Function : End If
+        Dim SqlStr1 As String = ""
+        Dim SqlStr2 As String = ""
+        Dim SortStr As String
+        ' Each non-empty filter is added with AND and wrapped in % on both sides, so every field
+        ' is a substring match.
+        If ComboBox3.Text.Trim = "" Then '會計科目
+            SqlStr2 = ""
+        Else
+            SqlStr2 = "  SubjectCode Like '%" & SqlQuote(ComboBox3.Text.Trim()) & "%' "
+        End If
+        If TextBox2.Text.Trim <> "" Then    '借方科目子項
+            If SqlStr2 = "" Then
+                SqlStr2 = "( SubjectName Like '%" & SqlQuote(TextBox2.Text.Trim()) & "%') "
+            Else
+                SqlStr2 = SqlStr2 & " AND ( SubjectName Like '%" & SqlQuote(TextBox2.Text.Trim()) & "%') "
+            End If
+        End If
+        If TextBox3.Text.Trim <> "" Then    '借方
+            If SqlStr2 = "" Then
+                SqlStr2 = "( Borrow Like '%" & SqlQuote(TextBox3.Text.Trim()) & "%') "
+            Else
+                SqlStr2 = SqlStr2 & " AND ( Borrow Like '%" & SqlQuote(TextBox3.Text.Trim()) & "%') "
+            End If
+        End If
+        If TextBox4.Text.Trim <> "" Then    '金額
+            If SqlStr2 = "" Then
+                ' Amount is matched as text, so "50" also finds 150, 500 and 50.5.
+                SqlStr2 = "( Amount Like '%" & SqlQuote(TextBox4.Text.Trim()) & "%') "
+            Else
+                SqlStr2 = SqlStr2 & " AND ( Amount Like '%" & SqlQuote(TextBox4.Text.Trim()) & "%') "
+            End If
+        End If
+        If TextBox5.Text.Trim <> "" Then    '說明
+            If SqlStr2 = "" Then
+                SqlStr2 = "( Explain Like '%" & SqlQuote(TextBox5.Text.Trim()) & "%') "
+            Else
+                SqlStr2 = SqlStr2 & " AND ( Explain Like '%" & SqlQuote(TextBox5.Text.Trim()) & "%') "
+            End If
+        End If
+        ' The join condition always comes first in the WHERE clause, so any detail filter must
+        ' start with AND.
+        If SqlStr2 <> "" Then SqlStr2 = " AND  " & SqlStr2
+        SqlStr1 = ""
+
+        Select Case ComboBox1.Text.ToString    '排列順序
+            Case "傳票編號", "传票编号"
+                SortStr = " ORDER BY SubpoenaNo"
+            Case "傳票日期", "传票日期"
+                SortStr = " ORDER BY SubpoenaDate"
+            Case "備註", "备注"
+                SortStr = " ORDER BY Explain"
+            Case Else
+                SortStr = " ORDER BY SubpoenaNo"
+        End Select
+        ' DISTINCT is needed because the join returns one row per detail line, so a voucher with
+        ' three matching lines would otherwise be listed three times.
+        ListSqlSTR = "SELECT DISTINCT D004_Subpoena_Main.SubpoenaNo AS SubpoenaNo, SubpoenaDate,D004_Subpoena_Main.Explain AS Explain " &
+                     " from  D004_Subpoena_Main,D004_Subpoena_Details  WHERE  (D004_Subpoena_Details.SubpoenaNo = D004_Subpoena_Main.SubpoenaNo) " &
+                     SqlStr2 & SqlStr1 & SortStr
+        ' The list tab is shown only when rows were loaded; otherwise the current tab stays and a
+        ' message appears.
+        If S001_Load載入清單(ListSqlSTR) Then
+            TabControl1.SelectedIndex = 0
+        Else
+            MsgBox("查無資料")
+        End If
+
+        Return True
+    End Function
+    Private Function SqlQuote(ByVal Text As String) As String
+        ' Every single quote is doubled so typed text stays inside its SQL string literal, for
+        ' example ab'c becomes ab''c.
+        Return Replace(Text, "'", "''")
+    End Function
+    Public Sub New()
+        ' The UI culture is set before InitializeComponent because the localized resources for the
+        ' controls are read while the form is being built.
+        If LanguageID <> "" Then
+            System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo(M001_StarModule.LanguageID)
+        End If
+        InitializeComponent()
+    End Sub
+
+#Region "自定函數"
+    Function 借貸平衡檢查() As String
+        Dim Total As Decimal
+        Dim Return_Total As Decimal
+        Dim i As Integer
+        ' Only the direction cell of the first row is tested here; if it is empty the function
+        ' returns an empty string and leaves the save button as it was.
+        If DGDetails.Rows(i).Cells(3).Value Is Nothing Then
+            Return ""
+        End If
+        Total = 0
+        Return_Total = 0
+        ' The loop stops one short of Rows.Count, so the trailing grid row is never summed.
+        For i = 0 To DGDetails.Rows.Count - 2
+            Select Case DGDetails.Rows(i).Cells(3).Value.ToString
+                ' Debit lines are aligned left and credit lines right, so the two sides can be
+                ' told apart in the grid.
+                Case "借", "借", "借", "借"
+                    Total += Val(DGDetails.Rows(i).Cells(4).Value.ToString)
+                    DGDetails.Rows(i).Cells(3).Style.Alignment = DataGridViewContentAlignment.MiddleLeft
+                Case "貸", "_貸", "贷", "_贷"
+                    Return_Total += Val(DGDetails.Rows(i).Cells(4).Value.ToString)
+                    DGDetails.Rows(i).Cells(3).Style.Alignment = DataGridViewContentAlignment.MiddleRight
+                Case Else
+            End Select
+        Next
+        LabSumTotal.Text = Total
+        LabReturnSum.Text = Return_Total
+        ' A zero side disables saving before the equality test, so an empty voucher where both
+        ' sides are 0 is never reported as balanced.
+        If Total = 0 Or Return_Total = 0 Then
+            Me.bnSave.Enabled = False
+            Label2.ForeColor = Color.Red
+            Return "金額為零"
+        End If
+        ' Debit lines of 100 and 50 against one credit of 150 balance; against a credit of 120 the
+        ' text ends with "誤差: 30".
+        If Total = Return_Total Then
+            Me.bnSave.Enabled = True
+            Label2.ForeColor = Color.Green
+            Return "借貸平衡"
+        Else
+            Me.bnSave.Enabled = False
+            Label2.ForeColor = Color.Red
+            Return "借貸不平衡，誤差: " & Math.Abs(Total - Return_Total)
+        End If
+    End Function
+    Sub AfterOpenMdb()
+        Me.Label2.Text = 借貸平衡檢查()
+    End Sub
+    Public Function GetNewId() As String
+        Return 取得依日期單據編號(MyTableName, MyIDFieldName, Val(MaskedTextBox1.Text.ToString))
+    End Function
+    Sub ComBo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        Dim pp As String
+        Dim Q As Char
+        Dim QQ As Integer
+        pp = DGDetails.Columns(DGDetails.CurrentCell.ColumnIndex).Name
+        Select Case pp
+            Case "SubjectCode"
+                ' The first digit of the account code picks the account tab, so a code starting
+                ' with 3 selects tab index 2; a first character of 0 or a non-digit leaves the tab
+                ' unchanged.
+                QQ = Val(Strings.Left(sender.TEXT, 1))
+                If QQ >= 1 And QQ <= 9 Then
+                    If TabControl2.SelectedIndex <> QQ - 1 Then
+                        TabControl2.SelectedIndex = QQ - 1
+                    End If
+                End If
+            Case "Borrow"
+                Q = e.KeyChar
+                QQ = Asc(Q.ToString)
+                ' The space bar (character 32) switches the line between debit and credit, and the
+                ' space itself is not entered.
+                If QQ = 32 Then
+                    e.KeyChar = ""
+                    If sender.text = "借" Or sender.text = "借" Then
+                        sender.text = My.Resources.貸
+                    Else
+                        sender.text = My.Resources.借
+                    End If
+                    Application.DoEvents()
+                End If
+            Case Else
+        End Select
+    End Sub
+#End Region
+    '明細
+    Private Sub 填入明細(ByVal sender As Object)
+        Dim i As Integer
+        ' New detail lines are added only in add or edit mode.
+        If beAddNew = False And beEdit = False Then
+            Exit Sub
+        End If
+        Ds.Tables("Details").Rows.Add()
+        i = Ds.Tables("Details").Rows.Count - 1
+        With Ds.Tables("Details")
+            ' Item numbers are 1-based and follow the table's row count, so the third line gets 3.
+            .Rows(i).Item("ItemNo") = i + 1
+            '借方科目
+            .Rows(i).Item("SubjectCode") = sender.Rows(sender.CurrentRow.Index).Cells("AccountCode").Value
+            '借方科目子項
+            .Rows(i).Item("SubjectName") = sender.Rows(sender.CurrentRow.Index).Cells("AccountTitle").Value
+        End With
+        計算()
+        ' This uses the same index in the grid as in the table, which assumes the grid shows the
+        ' Details rows in the same order.
+        DGDetails.Rows(i).Cells(3).Selected = True
+        ' A new line defaults to debit, and the totals are computed again after the change.
+        DGDetails.Rows(i).Cells(3).Value = "借"
+        計算()
+    End Sub
+    '從檢調表雙擊叫出
+    Private Sub dgDeliveryList1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        填入明細(sender)
+    End Sub
+    '會計科目明細分頁 查詢
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        明細查詢()
+    End Sub
+    Private Sub DGDetails_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGDetails.CellContentClick
+
+    End Sub
+End Class
+#Region "     日曆欄       "
+Public Class CalendarColumn1    '//用來顯示行事曆
+    Inherits DataGridViewColumn
+    Public Sub New()
+        MyBase.New(New CalendarCell)
+    End Sub
+    Public Overrides Property CellTemplate() As System.Windows.Forms.DataGridViewCell
+        Get
+            Return MyBase.CellTemplate
+        End Get
+        ' The CalendarColumn only operates with CalendarCell cells.
+        Set(ByVal value As DataGridViewCell)
+            ' Nothing is let through; any other template must pass the CalendarCell type test or
+            ' the setter throws.
+            If value IsNot Nothing AndAlso _
+                value.GetType().IsAssignableFrom(GetType(CalendarCell)) = False Then
+                Throw New InvalidCastException("必須是一個 CalendarCell")
+            End If
+            MyBase.CellTemplate = value
+        End Set
+    End Property
+End Class
+Public Class CalendarCell1  '//用來顯示行事曆
+    Inherits DataGridViewTextBoxCell
+    Public Sub New()
+        Me.Style.Format = "d"
+    End Sub
+    Public Overloads Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal _
+            dataGridViewCellStyle As System.Windows.Forms.DataGridViewCellStyle)
+        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+        ' DirectCast throws unless the grid's editing control is a CalendarEditingControl, which
+        ' is the type EditType reports.
+        Dim ctl As CalendarEditingControl = DirectCast(Me.DataGridView.EditingControl, CalendarEditingControl)
+
+        If NoNull(Me.Value) <> "" Then
+
+            Dim Value As String
+            If IsDate(Me.Value) Then
+                Value = Me.Value
+            Else
+                ' A value that is not a date is taken as yyyyMMdd and rewritten as yyyy/MM/dd; a
+                ' shorter or non-numeric value makes CDate throw.
+                Value = Left(Me.Value, 4) & "/" & Mid(Me.Value, 5, 2) & "/" & Right(Me.Value, 2)   '右邊2位數 正確  
+            End If
+            ctl.Value = CDate(Value)
+        End If
+    End Sub
+    Public Overrides ReadOnly Property EditType() As System.Type
+        Get
+            Return GetType(CalendarEditingControl)
+        End Get
+    End Property
+    Public Overrides ReadOnly Property ValueType() As System.Type
+        Get
+            Return GetType(DateTime)
+        End Get
+    End Property
+    Public Overrides ReadOnly Property DefaultNewRowValue() As Object
+        Get
+            ' New rows start with the current date and time.
+            Return DateTime.Now
+        End Get
+    End Property
+End Class
+Class CalendarEditingControl1   '//用來顯示行事曆
+    Inherits DateTimePicker
+    Implements IDataGridViewEditingControl
+    Dim dataGridViewControl As DataGridView
+    Dim valueIsChanged As Boolean = False
+    Dim rowIndexNum As Integer
+
+    Public Sub New()
+        Me.Format = DateTimePickerFormat.Short
+    End Sub
+    Public Property EditingControlFormattedValue() As Object Implements IDataGridViewEditingControl.EditingControlFormattedValue
+        Get
+            ' The short date string follows the current culture, and the setter parses it back
+            ' with that same culture.
+            Return Me.Value.ToShortDateString()
+        End Get
+        Set(ByVal value As Object)
+            If TypeOf value Is String Then
+                Me.Value = DateTime.Parse(CStr(value))
+            End If
+        End Set
+    End Property
+    Public Function GetEditingControlFormattedValue(ByVal context As DataGridViewDataErrorContexts) As Object _
+                Implements IDataGridViewEditingControl.GetEditingControlFormattedValue
+        Return Value.ToShortDateString()
+    End Function
+    Public Sub ApplyCellStyleToEditingControl(ByVal dataGridViewCellStyle As DataGridViewCellStyle) Implements IDataGridViewEditingControl.ApplyCellStyleToEditingControl
+        Me.Font = dataGridViewCellStyle.Font
+        Me.CalendarForeColor = dataGridViewCellStyle.ForeColor
+        Me.CalendarMonthBackground = dataGridViewCellStyle.BackColor
+    End Sub
+    Public Property EditingControlRowIndex() As Integer Implements IDataGridViewEditingControl.EditingControlRowIndex
+        Get
+            Return Me.rowIndexNum
+        End Get
+        Set(ByVal value As Integer)
+            Me.rowIndexNum = value
+        End Set
+    End Property
+    Public Function EditingControlWantsInputKey(ByVal key As Keys, ByVal dataGridViewWantsInputKey As Boolean) As Boolean _
+                    Implements IDataGridViewEditingControl.EditingControlWantsInputKey
+        ' Let the DateTimePicker handle the keys listed.
+        Select Case key And Keys.KeyCode
+            Case Keys.Left, Keys.Up, Keys.Down, Keys.Right, _
+                Keys.Home, Keys.End, Keys.PageDown, Keys.PageUp
+
+                Return True
+            Case Else
+                Return False
+        End Select
+    End Function
+
+    Public Sub PrepareEditingControlForEdit(ByVal selectAll As Boolean) Implements IDataGridViewEditingControl.PrepareEditingControlForEdit
+    End Sub
+
+    Public ReadOnly Property RepositionEditingControlOnValueChange() As Boolean Implements IDataGridViewEditingControl.RepositionEditingControlOnValueChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public Property EditingControlDataGridView() As DataGridView Implements IDataGridViewEditingControl.EditingControlDataGridView
+        Get
+            Return dataGridViewControl
+        End Get
+        Set(ByVal value As DataGridView)
+            dataGridViewControl = value
+        End Set
+    End Property
+
+    Public Property EditingControlValueChanged() As Boolean Implements IDataGridViewEditingControl.EditingControlValueChanged
+        Get
+            Return Me.valueIsChanged
+        End Get
+        Set(ByVal value As Boolean)
+            Me.valueIsChanged = value
+        End Set
+    End Property
+
+    Public ReadOnly Property EditingPanelCursor() As Cursor Implements IDataGridViewEditingControl.EditingPanelCursor
+        Get
+            Return MyBase.Cursor
+        End Get
+    End Property
+
+    Protected Overrides Sub OnValueChanged(ByVal eventargs As EventArgs)
+        ' Notify the DataGridView that the contents of the cell
+        ' have changed.
+        Me.valueIsChanged = True
+        ' The grid is told the cell is dirty before ValueChanged is raised, so the new date is
+        ' committed when editing ends.
+        Me.EditingControlDataGridView.NotifyCurrentCellDirty(True)
+        MyBase.OnValueChanged(eventargs)
+    End Sub
+End Class
+#End Region

@@ -1,0 +1,358 @@
+Imports System.Data.SqlClient
+Imports System.Data.OleDb
+Partial Public Class F034_刀模管理
+    Inherits System.Windows.Forms.Form
+
+#Region "系統變數"
+
+
+    '===== Member Variable
+#End Region
+#Region "取回出入庫數據"
+    Private Sub F096_物料基資_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+
+    End Sub
+#End Region
+
+    ''' <summary>
+    ''' State "0" is the only one that allows navigation and record actions, and Save and Cancel
+    ''' only in "1" or "2". Any other status value disables all of them.
+    ''' </summary>
+    Public Sub SetButtons()
+        Me.bnMoveFirst.Enabled = Me.FStatus = "0"
+        Me.bnMovePrevious.Enabled = Me.FStatus = "0"
+        Me.bnMoveNext.Enabled = Me.FStatus = "0"
+        Me.bnMoveLast.Enabled = Me.FStatus = "0"
+        Me.bnAddNew.Enabled = (Me.FStatus = "0") And (AllowAddNew)
+        ' MyID <> Nothing on a String compares with the empty string in VB, so an empty ID
+        ' disables these buttons just as an unset one does.
+        Me.bnEdit.Enabled = (Me.FStatus = "0") And (MyID <> Nothing) And (AllowEdit)
+        Me.bnSave.Enabled = (Me.FStatus = "1") Or (Me.FStatus = "2")
+        Me.bnCancel.Enabled = (Me.FStatus = "1") Or (Me.FStatus = "2")
+        Me.bnPrint.Enabled = (Me.FStatus = "0") And (AllowPrint)
+        Me.bnPosition.ReadOnly = (Me.FStatus <> "0")
+        Me.bnDelete.Enabled = (Me.FStatus = "0") And (MyID <> Nothing) And (AllowEdit)
+        Me.bnPrint.Enabled = (Me.FStatus = "0") And (MyID <> Nothing) And (AllowEdit)
+        Me.bnApplyfor.Enabled = (Me.FStatus = "0") And (MyID <> Nothing) And (AllowEdit)
+        Me.bnApprov.Enabled = (Me.FStatus = "0") And (MyID <> Nothing) And (AllowEdit)
+    End Sub
+
+    Private Sub frmBase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' The status is set before the first SetButtons call, so the form opens with browse-state
+        ' buttons.
+        Me.MyTableStatus = "0"
+        Me.TabControl1.Visible = False           ' 將輸入欄隱藏
+        Me.SplitContainer1.Panel1Collapsed = True ' 將輸入欄隱藏
+        SetButtons()
+        SetGridList()
+        SetGrid3()
+        ' This hides the print button after SetButtons has set its Enabled state, so it stays out
+        ' of view whatever its permission.
+        Me.bnPrint.Visible = False
+        ' StartFlage stays False through the setup calls and is raised only after
+        ' CreateMainAdapter has run.
+        StartFlage = False
+        SetTextBox()
+        Me.CombSort.Items.Clear()
+        With Me.CombSort.Items
+            .Add("刀模號")
+            .Add("樣式")
+            .Add("產品代號") : .Add("產品名稱") : .Add("廠商") : .Add("存放處") : .Add("備註")
+        End With
+        Me.CombSort.Text = "刀模號"
+        With Me.ComboBox4.Items
+            .Clear()
+            .Add("刀模號") : .Add("樣式")
+            .Add("產品代號") : .Add("產品名稱") : .Add("廠商") : .Add("存放處") : .Add("備註")
+        End With
+
+        CustomizeListGridView()
+        With Me.TabControl1.TabPages
+            ' The table name, ID field and connection are all assigned before CreateMainAdapter
+            ' and the refresh below run.
+            FristNoTxt = "TM"
+            MyIDFieldName = "TmNo"
+            MyTableName = "D012_TmManager"
+            Me.MyConnection = TelverelConn
+            Me.ToolStripLabel1.Text = "物料代號"
+
+            VisibButton = True '顯示工具列按鈕
+            CreateMainAdapter()
+            ' This setter calls SetButtons at once, so the print permission takes effect without
+            ' another refresh.
+            AllowPrint = True
+            StartFlage = True
+
+            ' The pages are removed by key, leaving only the remaining tab for input.
+            .Remove(Me.TabControl1.TabPages("TabPage2"))
+            .Remove(Me.TabControl1.TabPages("TabPage3"))
+            讀取預設程式設定()
+            重新整理()
+            最後一筆()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' This runs after the sort lists are filled, so the saved text is applied to a populated list.
+    ''' </summary>
+    Sub 讀取預設程式設定()
+        ' The saved sort text replaces the default "刀模號" set during load, so the remembered order
+        ' wins.
+        Me.CombSort.Text = My.Settings.TM_ListSort
+        Me.SplitContainer1.SplitterDistance = My.Settings.TM_SplitterDistance
+        ' Keeps the list panel at least 200 wide. For example, a saved 150 is raised to 200, while
+        ' 350 is kept.
+        If Me.SplitContainer1.SplitterDistance < 200 Then Me.SplitContainer1.SplitterDistance = 200
+    End Sub
+
+#Region "property"
+    Public Property IsShowFindId() As String
+        Get
+            Return fIsShowFindId
+        End Get
+        Set(ByVal value As String)
+            fIsShowFindId = value
+        End Set
+    End Property
+
+    Public Property ListSqlSTR() As String
+        Get
+            Return FListSqlSTR
+        End Get
+        Set(ByVal value As String)
+            FListSqlSTR = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Changing the status does not refresh the toolbar. Callers must call SetButtons afterwards,
+    ''' as the load routine does.
+    ''' </summary>
+    Public Property MyTableStatus() As String
+        Get
+            Return FStatus
+        End Get
+        Set(ByVal value As String)
+            FStatus = value
+        End Set
+    End Property
+
+
+    Public Property MyBS() As BindingSource
+        Get
+            Return FBindingSource
+        End Get
+        Set(ByVal value As BindingSource)
+            FBindingSource = value
+            ' The navigator is pointed at the same source, so its position and move buttons follow
+            ' this binding.
+            Me.BindingNavigator1.BindingSource = value
+        End Set
+    End Property
+
+    Public Property dtBrowse() As DataTable
+        Get
+            Return FdtBrowse
+        End Get
+        Set(ByVal value As DataTable)
+            FdtBrowse = value
+        End Set
+    End Property
+
+    Public Property Ds() As DataSet
+        Get
+            Return FDs
+        End Get
+        Set(ByVal value As DataSet)
+            FDs = value
+        End Set
+    End Property
+
+
+    Public Property dtAddNewBrowse() As DataTable
+        Get
+            Return FdtAddNewBrowse
+        End Get
+        Set(ByVal value As DataTable)
+            FdtAddNewBrowse = value
+        End Set
+    End Property
+
+    Public Property DtEdit() As DataTable
+        Get
+            Return FDtEdit
+        End Get
+        Set(ByVal value As DataTable)
+            FDtEdit = value
+        End Set
+    End Property
+
+    Public Property VisibButton() As Boolean
+        Get
+            Return FVisibButton
+        End Get
+        Set(ByVal value As Boolean)
+            FVisibButton = value
+        End Set
+    End Property
+    Public Property MyID() As String
+        Get
+            Return FID
+        End Get
+        Set(ByVal value As String)
+            FID = value
+        End Set
+    End Property
+    Public Property OldID() As String
+        Get
+            Return OID
+        End Get
+        Set(ByVal value As String)
+            OID = value
+        End Set
+    End Property
+    Public Property NowID() As String
+        Get
+            Return NID
+        End Get
+        Set(ByVal value As String)
+            NID = value
+        End Set
+    End Property
+    Public Property IsChangeFlag() As Boolean
+        Get
+            Return IsChangeFlg
+        End Get
+        Set(ByVal value As Boolean)
+            IsChangeFlg = value
+        End Set
+    End Property
+    Public Property beEdit() As Boolean
+        Get
+            Return beEditFlag
+        End Get
+        Set(ByVal value As Boolean)
+            beEditFlag = value
+        End Set
+    End Property
+    Public Property beAddNew() As Boolean
+        Get
+            Return beAddNewFlag
+        End Get
+        Set(ByVal value As Boolean)
+            beAddNewFlag = value
+        End Set
+    End Property
+
+
+    Public Property MyTableName() As String
+        Get
+            Return FTableName
+        End Get
+        Set(ByVal value As String)
+            FTableName = value
+        End Set
+    End Property
+    Public Property MyIDFieldName() As String
+        Get
+            Return FIDFieldName
+        End Get
+        Set(ByVal value As String)
+            FIDFieldName = value
+        End Set
+    End Property
+    Public Property MyConnection() As SqlConnection
+        Get
+            Return FConnection
+        End Get
+        Set(ByVal value As SqlConnection)
+            FConnection = value
+        End Set
+    End Property
+
+    Public Property AllowPrint() As Boolean
+        Get
+            Return fAllowPrint
+        End Get
+        Set(ByVal value As Boolean)
+            fAllowPrint = value
+            SetButtons()
+        End Set
+    End Property
+
+    Public Property StartFlage() As Boolean
+        Get
+            Return fStartFlage
+        End Get
+        Set(ByVal value As Boolean)
+            fStartFlage = value    ''   如果为false 设置按钮等不起作用
+        End Set
+    End Property
+    ''' <summary>
+    ''' Like AllowEdit and AllowPrint, this setter refreshes the buttons immediately.
+    ''' </summary>
+    Public Property AllowAddNew() As Boolean
+        Get
+            Return fAllowAddNew
+        End Get
+        Set(ByVal value As Boolean)
+            fAllowAddNew = value    ''   如果為false 設置新增按鈕等不起作用
+            SetButtons()
+        End Set
+    End Property
+
+    Public Property AllowEdit() As Boolean
+        Get
+            Return fAllowEdit
+        End Get
+        Set(ByVal value As Boolean)
+            fAllowEdit = value    ''   如果为false 设置编辑按钮等不起作用
+            SetButtons()
+        End Set
+    End Property
+#End Region
+
+#Region " User Methods "
+    ''' <summary>
+    ''' IdType 0 shows the ID box without a border, and any other value gives it a 3D border. This
+    ''' always returns True, so it never blocks an add.
+    ''' </summary>
+    Public Function BeforeAddNew() As Boolean
+
+        If IdType = 0 Then
+            txtID.BorderStyle = BorderStyle.None
+        Else
+            txtID.BorderStyle = BorderStyle.Fixed3D
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' ChangeUpdate, AfterAddNew, AfterOpenMdb, AfterCancel, Serach and Find do nothing here.
+    ''' Behaviour comes only from an overriding class.
+    ''' </summary>
+    Public Overridable Sub ChangeUpdate()
+
+    End Sub
+    Public Overridable Sub AfterAddNew()
+
+    End Sub
+
+    Public Overridable Sub AfterOpenMdb()
+
+    End Sub
+
+    Public Overridable Sub AfterCancel()
+
+    End Sub
+
+    Public Overridable Sub Serach()
+
+    End Sub
+    Public Overridable Sub Find()
+
+    End Sub
+#End Region
+
+
+End Class
