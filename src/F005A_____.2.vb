@@ -14,11 +14,6 @@ Partial Public Class F005A_會計傳票
     Dim FAllowEdit As Boolean = True
     Dim FAllowPrint As Boolean = False
     Dim fIsShowFindId As Boolean = False
-    Private Property FMainDa As New SqlDataAdapter                           '明細查詢
-    Private Property FDetilAd As New SqlDataAdapter                          '明細
-    Private Property FMainoledbDa As New OleDbDataAdapter                     '明細查詢
-    Private Property FDetilOledbAd As New OleDbDataAdapter                    '明細
-    Private Property FDs As New DataSet
     '下列是本表單一定要設定的
     Property ListSqlSTR As String
     Property Ds As DataSet
@@ -319,13 +314,13 @@ Partial Public Class F005A_會計傳票
             '借方科目子項
             .Rows(i).Item("SubjectName") = sender.Rows(sender.CurrentRow.Index).Cells("AccountTitle").Value
         End With
-        計算()
+        AfterOpenMdb()
         ' This uses the same index in the grid as in the table, which assumes the grid shows the
         ' Details rows in the same order.
         DGDetails.Rows(i).Cells(3).Selected = True
         ' A new line defaults to debit, and the totals are computed again after the change.
         DGDetails.Rows(i).Cells(3).Value = "借"
-        計算()
+        AfterOpenMdb()
     End Sub
     '從檢調表雙擊叫出
     Private Sub dgDeliveryList1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -361,7 +356,7 @@ Public Class CalendarColumn1    '//用來顯示行事曆
         End Set
     End Property
 End Class
-Public Class CalendarCell1  '//用來顯示行事曆
+Public Class CalendarCell  '//用來顯示行事曆
     Inherits DataGridViewTextBoxCell
     Public Sub New()
         Me.Style.Format = "d"
@@ -403,7 +398,7 @@ Public Class CalendarCell1  '//用來顯示行事曆
         End Get
     End Property
 End Class
-Class CalendarEditingControl1   '//用來顯示行事曆
+Class CalendarEditingControl   '//用來顯示行事曆
     Inherits DateTimePicker
     Implements IDataGridViewEditingControl
     Dim dataGridViewControl As DataGridView
