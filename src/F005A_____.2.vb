@@ -125,6 +125,10 @@ Partial Public Class F005A_會計傳票
         S001_Load載入清單(ListSqlSTR)
         Return True
     End Function
+    Function S001_Load載入清單(ByVal SqlStr As String) As Boolean
+        FdtBrowse = 載入清單(dgListGrid, SqlStr)
+        Return FdtBrowse.Rows.Count > 0
+    End Function
     Function 明細查詢() As Boolean
         If StartFlage = True Then : Exit Function : End If
         Dim SqlStr1 As String = ""
