@@ -19,7 +19,6 @@ Friend Class RpcReader
 
     ''' <summary>Reads the next request of the batch; False when there is none.</summary>
     Function ReadRequest(ByRef procName As String, ByRef procId As Integer, parameters As List(Of RpcParameter)) As Boolean
-        If _pos < _data.Length AndAlso (_data(_pos) = &HFF OrElse _data(_pos) = &H80 OrElse _data(_pos) = &HFE) Then _pos += 1
         If _pos >= _data.Length Then Return False
         Dim nameLength = ReadUShort()
         procName = ""
@@ -38,6 +37,7 @@ Friend Class RpcReader
             p.Value = ReadTypedValue()
             parameters.Add(p)
         Loop
+        _pos += 1   ' the batch separator, if another request follows
         Return True
     End Function
 
