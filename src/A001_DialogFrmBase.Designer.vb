@@ -143,8 +143,6 @@ Partial Class A001_DialogFrmBase
         '
         Me.AcceptButton = Me.OK_Button
         Me.CancelButton = Me.Cancel_Button
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(435, 300)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label7, Me.Label2, Me.DateTimePicker1, Me.DateTimePicker2, Me.Label1, Me.ComboBox1, Me.Label3, Me.ComboBox2, Me.Label4, Me.ComboBox3, Me.Label5, Me.Label6, Me.ProgressBar1, Me.OK_Button, Me.Cancel_Button})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog

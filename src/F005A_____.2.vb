@@ -367,10 +367,12 @@ Public Class CalendarCell  '//用來顯示行事曆
     End Sub
     Public Overloads Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal _
             dataGridViewCellStyle As System.Windows.Forms.DataGridViewCellStyle)
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
         ' DirectCast throws unless the grid's editing control is a CalendarEditingControl, which
         ' is the type EditType reports.
         Dim ctl As CalendarEditingControl = DirectCast(Me.DataGridView.EditingControl, CalendarEditingControl)
+        ' The text box cell's own setup is not called, as under Mono it puts its text box in place of the
+        ' date picker; the picker is joined to the grid here, before its value is set.
+        ctl.EditingControlDataGridView = Me.DataGridView
 
         If NoNull(Me.Value) <> "" Then
 
