@@ -324,6 +324,7 @@ Public Class F007_分類帳報表
                         Else
                             NewRow2("T餘額") = Borrow2Amount - Borrow1Amount
                         End If
+                        myTable.Rows.Add(NewRow2)
                         '總計
                         TotalAmount = TotalAmount + Borrow1Amount
                         TotalAmount2 = TotalAmount2 + Borrow2Amount
@@ -484,6 +485,7 @@ Public Class F007_分類帳報表
                         Else
                             NewRow2("T餘額") = Borrow2Amount - Borrow1Amount
                         End If
+                        myTable.Rows.Add(NewRow2)
                         '總計
                         TotalAmount = TotalAmount + Borrow1Amount
                         TotalAmount2 = TotalAmount2 + Borrow2Amount
