@@ -70,6 +70,7 @@ Public Class ReportTests
         AddVoucher("20260307001", 20260307, 0, "8101", "借", 60, "1101", "貸", 60)
         Using Frm As New F008_損益表
             Frm.Show()
+            Frm.ComboBox2.Text = "001"
             Frm.DateTimePicker1.Value = #1/1/2026#
             Frm.DateTimePicker2.Value = #12/31/2026#
             Dim Report As ReportDocument = CloseDialog(Sub() Frm.損益計算2(#1/1/2026#, #12/31/2026#, "", "001", 0))
