@@ -98,6 +98,7 @@ Partial Class A001_DialogFrmBase
         '
         Me.ComboBox3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox3.Items.AddRange(New Object() {"內帳", "外帳"})
+        Me.ComboBox3.SelectedIndex = 0
         Me.ComboBox3.Location = New System.Drawing.Point(105, 152)
         Me.ComboBox3.Size = New System.Drawing.Size(140, 20)
         Me.ComboBox3.Name = "ComboBox3"
