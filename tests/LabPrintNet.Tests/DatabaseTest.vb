@@ -1,5 +1,8 @@
 Imports LabPrintNet
 
+' The program keeps its connection string and user in shared fields, so the tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Starts the SQL Server stand-in in-process on a free loopback port with a new database (schema
 ''' and seed) and points the program at it, as the user "admin" of the seed.

@@ -47,7 +47,9 @@ Public Class ReportTests
         AddVoucher("20261204001", 20261204, 0, "6101", "借", 50, "1101", "貸", 50)
         Using Frm As New F007_分類帳報表
             Frm.Show()
-            Dim Report As ReportDocument = CloseDialog(Sub() Frm.列印分類帳(#12/1/2026#, #12/31/2026#, "1101", ""))
+            Dim Shown = CloseDialog(Sub() Frm.列印分類帳(#12/1/2026#, #12/31/2026#, "1101", ""))
+            Assert.Equal(Nothing, TryCast(Shown, String))
+            Dim Report As ReportDocument = Shown
             Dim Rows = Report.DataSource.Rows.Cast(Of DataRow).Select(Function(r) NoNull(r("Explain1")) & ":" & NoNull(r("T餘額"))).ToArray()
             Assert.Equal({"期初:1000", ":1200", ":1150", "合計:150"}, Rows)
 
