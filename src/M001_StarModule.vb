@@ -55,12 +55,7 @@ Module M001_StarModule
     ''' </summary>
     Public Function SqlCommandFun(ByVal SqlStr As String, ByVal ParamArray Values As Object()) As Integer
         Using Conn As New SqlConnection(PwsSourceString)
-            Conn.Open()
-            Dim Cmd As New SqlCommand(SqlStr, Conn)
-            For i As Integer = 0 To Values.Length - 1
-                Cmd.Parameters.AddWithValue("@p" & i, Values(i))
-            Next
-            Return Cmd.ExecuteNonQuery()
+            Return 建立命令(SqlStr, Conn, Values).ExecuteNonQuery()
         End Using
     End Function
 
@@ -69,14 +64,21 @@ Module M001_StarModule
     ''' </summary>
     Public Function SqlScalarFun(ByVal SqlStr As String, ByVal ParamArray Values As Object()) As Object
         Using Conn As New SqlConnection(PwsSourceString)
-            Conn.Open()
-            Dim Cmd As New SqlCommand(SqlStr, Conn)
-            For i As Integer = 0 To Values.Length - 1
-                Cmd.Parameters.AddWithValue("@p" & i, Values(i))
-            Next
-            Dim Result As Object = Cmd.ExecuteScalar()
+            Dim Result As Object = 建立命令(SqlStr, Conn, Values).ExecuteScalar()
             Return If(Result Is Nothing, DBNull.Value, Result)
         End Using
+    End Function
+
+    ''' <summary>
+    ''' 開啟連線並建立語法命令，@p0、@p1… 依序取 Values。
+    ''' </summary>
+    Private Function 建立命令(ByVal SqlStr As String, ByVal Conn As SqlConnection, ByVal Values As Object()) As SqlCommand
+        Conn.Open()
+        Dim Cmd As New SqlCommand(SqlStr, Conn)
+        For i As Integer = 0 To Values.Length - 1
+            Cmd.Parameters.AddWithValue("@p" & i, Values(i))
+        Next
+        Return Cmd
     End Function
 
     ''' <summary>
