@@ -106,6 +106,15 @@ Partial Public Class F034_刀模管理
     End Sub
 
 #Region "property"
+    Public Property FristNoTxt() As String
+        Get
+            Return fFristNoTxt
+        End Get
+        Set(ByVal value As String)
+            fFristNoTxt = value
+        End Set
+    End Property
+
     Public Property IsShowFindId() As String
         Get
             Return fIsShowFindId
@@ -354,5 +363,77 @@ Partial Public Class F034_刀模管理
     End Sub
 #End Region
 
+#Region "樣板機制"
+    Sub SetGridList()
+        設定清單格(Me.dgListGrid)
+    End Sub
+
+    Sub SetGrid3()
+        設定清單格(Me.dgDeliveryList)
+    End Sub
+
+    ''' <summary>
+    ''' 瀏覽時輸入欄位唯讀；刀模號由程式編號 (IdType 0) 時一律唯讀，否則只在新增時可輸入。
+    ''' </summary>
+    Sub SetTextBox()
+        設定輸入(Me.FStatus = "0", Me.TextBox2, Me.TextBox3, Me.TextBox4, Me.TextBox5, Me.TextBox6, Me.TextBox7, Me.TextBox8)
+        Me.txtID.ReadOnly = (Me.FStatus <> "1") Or (IdType = 0)
+    End Sub
+
+    Sub CustomizeListGridView()
+        設定清單欄位(Me.dgListGrid, "TmNo", "刀模號", "TmStyle", "樣式", "ProductNo", "產品代號", "ProductName", "產品名稱",
+                     "FactoryName", "廠商", "StoragePlace", "存放處", "Remark", "備註")
+    End Sub
+
+    ''' <summary>
+    ''' 一筆刀模的 Adapter (以 @p0 取刀模號)、資料集與 BindingSource，並繫結輸入欄位。
+    ''' </summary>
+    Sub CreateMainAdapter()
+        FMainDa = 建立Adapter("SELECT * FROM " & MyTableName & " WHERE " & MyIDFieldName & "=@p0", MyConnection, "")
+        MyBS = 建立記錄來源(FMainDa, MyTableName)
+        FDs = MyBS.DataSource
+        繫結欄位(MyBS, Me.txtID, "TmNo", Me.TextBox2, "TmStyle", Me.TextBox3, "ProductNo", Me.TextBox4, "ProductName",
+                 Me.TextBox5, "FactoryName", Me.TextBox6, "StoragePlace", Me.TextBox7, "Remark", Me.TextBox8, "PhotoPath",
+                 Me.TxtCreateUser, "CreateUser", Me.txtCreateDate, "CreateDate", Me.txtModifyUser, "ModifyUser", Me.txtModifyDate, "ModifyDate")
+    End Sub
+
+    ''' <summary>
+    ''' 清單依 CombSort 排序；ComboBox5 不空白時只列 ComboBox4 所選欄位含該文字的刀模。
+    ''' </summary>
+    Function 重新整理() As Boolean
+        FdtBrowse = 排序篩選清單(Me.dgListGrid, MyTableName, Me.CombSort.Text, Me.ComboBox4.Text, Me.ComboBox5.Text)
+        Return FdtBrowse.Rows.Count > 0
+    End Function
+
+    Sub 最後一筆()
+        顯示記錄(清單移動(Me.dgListGrid, 2, MyIDFieldName))
+    End Sub
+
+    ''' <summary>
+    ''' 顯示該刀模與其照片 (照片檔不存在時不顯示)，回到瀏覽狀態。
+    ''' </summary>
+    Sub 顯示記錄(ByVal ID As String)
+        MyID = ID
+        載入記錄(FMainDa, FDs.Tables(MyTableName), ID)
+        清單定位(Me.dgListGrid, Me.BindingNavigator1, MyIDFieldName, ID)
+        mblnPhotoExist = 載入照片(Me.TextBox8.Text, Me.picSrc2)
+        PhotoAdjustment(Me.picDst2, Me.picSrc2, Me.imgView2, mblnPhotoExist)
+        設定狀態("0")
+    End Sub
+
+    Sub 設定狀態(ByVal Status As String)
+        MyTableStatus = Status
+        SetTextBox()
+        SetButtons()
+    End Sub
+
+    ''' <summary>
+    ''' FristNoTxt 之後接四位流水號，為現有最大編號的下一號 (第一號為 TM0001)。
+    ''' </summary>
+    Public Function GetNewId() As String
+        Dim LastNo As String = NoNull(SqlScalarFun("SELECT MAX(" & MyIDFieldName & ") FROM " & MyTableName & " WHERE " & MyIDFieldName & " LIKE @p0", FristNoTxt & "%"))
+        Return FristNoTxt & Format(Val(Mid(LastNo, FristNoTxt.Length + 1)) + 1, "0000")
+    End Function
+#End Region
 
 End Class

@@ -83,9 +83,174 @@ Module M004_記錄畫面
             .Item("bnCancel").Enabled = (Status = "1") Or (Status = "2")
             .Item("bnDelete").Enabled = (Status = "0") And HasID And AllowEdit
             .Item("bnPrint").Enabled = (Status = "0") And HasID And AllowPrint
-            .Item("bnApplyfor").Enabled = (Status = "0") And HasID And AllowEdit
-            .Item("bnApprov").Enabled = (Status = "0") And HasID And AllowEdit
+            If .ContainsKey("bnApplyfor") Then .Item("bnApplyfor").Enabled = (Status = "0") And HasID And AllowEdit
+            If .ContainsKey("bnApprov") Then .Item("bnApprov").Enabled = (Status = "0") And HasID And AllowEdit
             CType(.Item("bnPosition"), ToolStripTextBox).ReadOnly = (Status <> "0")
         End With
     End Sub
+
+    ''' <summary>
+    ''' 清單表格的外觀：唯讀、整列單選，不可新增或刪除列。
+    ''' </summary>
+    Public Sub 設定清單格(ByVal Grid As DataGridView)
+        Grid.ReadOnly = True
+        Grid.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+        Grid.MultiSelect = False
+        Grid.AllowUserToAddRows = False
+        Grid.AllowUserToDeleteRows = False
+    End Sub
+
+    ''' <summary>
+    ''' 依 (欄位名稱, 標題) 成對設定清單的欄，欄名與 DataPropertyName 皆為欄位名稱。
+    ''' </summary>
+    Public Sub 設定清單欄位(ByVal Grid As DataGridView, ByVal ParamArray Pairs As String())
+        Grid.AutoGenerateColumns = False
+        Grid.Columns.Clear()
+        For i As Integer = 0 To Pairs.Length - 1 Step 2
+            Grid.Columns.Add(Pairs(i), Pairs(i + 1))
+            Grid.Columns(Pairs(i)).DataPropertyName = Pairs(i)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' 清單中標題為 標題 的欄位名稱，沒有這個標題時為第一欄。
+    ''' </summary>
+    Public Function 欄位名稱(ByVal Grid As DataGridView, ByVal 標題 As String) As String
+        For Each Column As DataGridViewColumn In Grid.Columns
+            If Column.HeaderText = 標題 Then Return Column.DataPropertyName
+        Next
+        Return Grid.Columns(0).DataPropertyName
+    End Function
+
+    ''' <summary>
+    ''' 載入 表 的清單，依標題 排序 的欄排列；篩選值 不空白時只列標題 篩選欄 的欄含有該文字者。
+    ''' </summary>
+    Public Function 排序篩選清單(ByVal Grid As DataGridView, ByVal 表 As String, ByVal 排序 As String, ByVal 篩選欄 As String, ByVal 篩選值 As String) As DataTable
+        Dim OrderStr As String = " ORDER BY " & 欄位名稱(Grid, 排序)
+        If 篩選值.Trim = "" Then Return 載入清單(Grid, "SELECT * FROM " & 表 & OrderStr)
+        Return 載入清單(Grid, "SELECT * FROM " & 表 & " WHERE " & 欄位名稱(Grid, 篩選欄) & " LIKE @p0" & OrderStr, "%" & 篩選值.Trim & "%")
+    End Function
+
+    ''' <summary>
+    ''' 建立 Da 的資料集 (資料表名稱為 表) 並傳回其上的 BindingSource。
+    ''' </summary>
+    Public Function 建立記錄來源(ByVal Da As SqlDataAdapter, ByVal 表 As String) As BindingSource
+        Dim Ds As New DataSet
+        Da.Fill(Ds, 表)
+        Return New BindingSource(Ds, 表)
+    End Function
+
+    ''' <summary>
+    ''' 以 ID 重新載入 Da 的記錄到 Table (Da 的語法以 @p0 取 ID)，傳回是否找到。
+    ''' </summary>
+    Public Function 載入記錄(ByVal Da As SqlDataAdapter, ByVal Table As DataTable, ByVal ID As String) As Boolean
+        Table.Clear()
+        Da.SelectCommand.Parameters("@p0").Value = ID
+        Return Da.Fill(Table) > 0
+    End Function
+
+    ''' <summary>
+    ''' 工具列的 bnPosition 顯示 ID，清單選到 IDField 為 ID 的列。
+    ''' </summary>
+    Public Sub 清單定位(ByVal Grid As DataGridView, ByVal Nav As ToolStrip, ByVal IDField As String, ByVal ID As String)
+        Nav.Items("bnPosition").Text = ID
+        For Each Row As DataGridViewRow In Grid.Rows
+            If NoNull(Row.Cells(IDField).Value) = ID Then Grid.CurrentCell = Row.Cells(IDField)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' 移動按鈕的方向，供 清單移動 使用：第一 0、上一 -1、下一 1、最後 2。
+    ''' </summary>
+    Public Function 移動方向(ByVal Button As ToolStripItem) As Integer
+        Select Case Button.Name
+            Case "bnMoveFirst" : Return 0
+            Case "bnMovePrevious" : Return -1
+            Case "bnMoveNext" : Return 1
+            Case Else : Return 2
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' 照片檔存在時載入 picSrc (picSrc 隨照片調整大小)，傳回照片是否存在。
+    ''' </summary>
+    Public Function 載入照片(ByVal 路徑 As String, ByVal picSrc As PictureBox) As Boolean
+        If 路徑 = "" OrElse Not IO.File.Exists(路徑) Then Return False
+        picSrc.Load(路徑)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' 輸入欄位在瀏覽時唯讀，新增或修改時可輸入。
+    ''' </summary>
+    Public Sub 設定輸入(ByVal 唯讀 As Boolean, ByVal ParamArray Boxes As TextBox())
+        For Each Box As TextBox In Boxes
+            Box.ReadOnly = 唯讀
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' 按 Enter 時移到下一個輸入欄位。
+    ''' </summary>
+    Public Sub 下一欄(ByVal sender As Control, ByVal e As KeyPressEventArgs)
+        If e.KeyChar = ChrW(Keys.Enter) Then
+            e.Handled = True
+            sender.FindForm.SelectNextControl(sender, True, True, True, True)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 顯示或隱藏左邊的清單。
+    ''' </summary>
+    Public Sub 切換清單(ByVal Split As SplitContainer)
+        Split.Panel1Collapsed = Not Split.Panel1Collapsed
+        For Each Item As Control In Split.Panel1.Controls
+            Item.Visible = Not Split.Panel1Collapsed
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' 在 Bs 加入一筆記錄，依 (欄位名稱, 值) 成對填入起始值。
+    ''' </summary>
+    Public Sub 新增記錄(ByVal Bs As BindingSource, ByVal ParamArray Pairs As Object())
+        Dim View As DataRowView = CType(Bs.AddNew(), DataRowView)
+        For i As Integer = 0 To Pairs.Length - 1 Step 2
+            View(Pairs(i)) = Pairs(i + 1)
+        Next
+        Bs.EndEdit()
+        Bs.ResetCurrentItem()
+    End Sub
+
+    ''' <summary>
+    ''' 依 (Adapter, 資料表) 成對寫回資料庫；資料庫拒絕時顯示原因並傳回 False。
+    ''' </summary>
+    Public Function 更新資料(ByVal ParamArray Pairs As Object()) As Boolean
+        Try
+            For i As Integer = 0 To Pairs.Length - 1 Step 2
+                CType(Pairs(i), SqlDataAdapter).Update(CType(Pairs(i + 1), DataTable))
+            Next
+            Return True
+        Catch ex As SqlException
+            MsgBox("存檔失敗：" & ex.Message, MsgBoxStyle.Exclamation)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' 結束 Bs 目前記錄的編輯，記下異動者與時間，再依 (Adapter, 資料表) 成對寫回資料庫。
+    ''' </summary>
+    Public Function 存檔記錄(ByVal Bs As BindingSource, ByVal IsNew As Boolean, ByVal ParamArray Pairs As Object()) As Boolean
+        Bs.EndEdit()
+        記錄異動(CType(Bs.Current, DataRowView).Row, IsNew)
+        Return 更新資料(Pairs)
+    End Function
+
+    ''' <summary>
+    ''' 確認後刪除 Bs 目前的記錄 (明細隨資料集的關聯刪除)，再依 (Adapter, 資料表) 成對寫回資料庫。
+    ''' </summary>
+    Public Function 刪除記錄(ByVal Bs As BindingSource, ByVal ID As String, ByVal ParamArray Pairs As Object()) As Boolean
+        If MsgBox("確定要刪除「" & ID & "」嗎？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Return False
+        CType(Bs.Current, DataRowView).Row.Delete()
+        Return 更新資料(Pairs)
+    End Function
 End Module
