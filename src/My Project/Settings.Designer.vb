@@ -15,59 +15,44 @@ Namespace My
             End Get
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,14330;Initial Catalog=LabPrintNet;User ID=sa;Password=sa")> _
-        Public Property SqlConnectionString() As String
+        Public ReadOnly Property SqlConnectionString() As String
             Get
                 Return CType(Me("SqlConnectionString"), String)
             End Get
-            Set(ByVal value As String)
-                Me("SqlConnectionString") = value
-            End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("True")> _
-        Public Property SqlVerFlag() As Boolean
+        Public ReadOnly Property SqlVerFlag() As Boolean
             Get
                 Return CType(Me("SqlVerFlag"), Boolean)
             End Get
-            Set(ByVal value As Boolean)
-                Me("SqlVerFlag") = value
-            End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("admin")> _
-        Public Property UserName() As String
+        Public ReadOnly Property UserName() As String
             Get
                 Return CType(Me("UserName"), String)
             End Get
-            Set(ByVal value As String)
-                Me("UserName") = value
-            End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("")> _
-        Public Property LanguageID() As String
+        Public ReadOnly Property LanguageID() As String
             Get
                 Return CType(Me("LanguageID"), String)
             End Get
-            Set(ByVal value As String)
-                Me("LanguageID") = value
-            End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("示範股份有限公司")> _
-        Public Property CompanyName() As String
+        Public ReadOnly Property CompanyName() As String
             Get
                 Return CType(Me("CompanyName"), String)
             End Get
-            Set(ByVal value As String)
-                Me("CompanyName") = value
-            End Set
         End Property
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
