@@ -41,6 +41,15 @@ Module M004_記錄畫面
     End Sub
 
     ''' <summary>
+    ''' 存檔前將輸入欄位的值寫回資料列 (工具列按鈕不取得焦點，欄位不會先驗證)；DataSourceUpdateMode.Never 的繫結不寫回。
+    ''' </summary>
+    Public Sub 寫回欄位(ByVal Bs As BindingSource)
+        For Each B As Binding In Bs.CurrencyManager.Bindings
+            If B.DataSourceUpdateMode <> DataSourceUpdateMode.Never Then B.WriteValue()
+        Next
+    End Sub
+
+    ''' <summary>
     ''' 新增時記錄建立者與建立時間，每次存檔記錄修改者與修改時間。
     ''' </summary>
     Public Sub 記錄異動(ByVal Row As DataRow, ByVal IsNew As Boolean)
