@@ -33,6 +33,7 @@ Partial Public Class F005A_會計傳票
                 If MsgBox(My.Resources.通常已經核准之傳票不可修改您確定仍然要修改嗎, vbYesNo) = vbNo Then
                     Return False
                 End If
+                Return True
             Else
                 MsgBox(My.Resources.已核准之傳票不可修改請洽總監督, MsgBoxStyle.OkOnly)
                 Return False
@@ -121,7 +122,7 @@ Partial Public Class F005A_會計傳票
             Case Else
                 SortStr = " ORDER BY SubpoenaNo"
         End Select
-        ListSqlSTR = "select D004_Subpoena_Main.* from D004_Subpoena_Main WHERE  (SubpoenaDate>=" & DateStart & " AND SubpoenaDate <=" & DateEnd & ") " & SqlStr
+        ListSqlSTR = "select D004_Subpoena_Main.* from D004_Subpoena_Main WHERE  (SubpoenaDate>=" & DateStart & " AND SubpoenaDate <=" & DateEnd & ") " & SqlStr & SortStr
         S001_Load載入清單(ListSqlSTR)
         Return True
     End Function
