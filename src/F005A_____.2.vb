@@ -328,16 +328,232 @@ Partial Public Class F005A_會計傳票
         AfterOpenMdb()
     End Sub
     '從檢調表雙擊叫出
-    Private Sub dgDeliveryList1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgDeliveryList1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgDeliveryList1.DoubleClick, dgDeliveryList2.DoubleClick, dgDeliveryList3.DoubleClick, dgDeliveryList4.DoubleClick, dgDeliveryList5.DoubleClick, dgDeliveryList6.DoubleClick, dgDeliveryList7.DoubleClick, dgDeliveryList8.DoubleClick, dgDeliveryList9.DoubleClick
         填入明細(sender)
     End Sub
     '會計科目明細分頁 查詢
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         明細查詢()
     End Sub
     Private Sub DGDetails_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGDetails.CellContentClick
 
     End Sub
+
+#Region "記錄畫面"
+    Private Sub F005A_會計傳票_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' StartFlage 為 True 時 重新整理、明細查詢 不動作，畫面設定完成後才載入清單。
+        StartFlage = True
+        MyTableName = "D004_Subpoena_Main"
+        MyIDFieldName = "SubpoenaNo"
+        FDetialTableName = "D004_Subpoena_Details"
+        FDetialIDFieldName = "SubpoenaNo"
+        FConnection = TelverelConn
+        FStatus = "0"
+        '會計科目 1.資產 … 9.非經常營業損益，依科目代號第一碼
+        Dim Grids() As DataGridView = {dgDeliveryList1, dgDeliveryList2, dgDeliveryList3, dgDeliveryList4, dgDeliveryList5, dgDeliveryList6, dgDeliveryList7, dgDeliveryList8, dgDeliveryList9}
+        For i As Integer = 0 To 8
+            Grids(i).AllowUserToAddRows = False
+            Grids(i).ReadOnly = True
+            載入清單(Grids(i), "SELECT AccountCode, AccountTitle FROM D001_AccountingSubject WHERE AccountCode LIKE @p0 ORDER BY AccountCode", (i + 1) & "%")
+        Next
+        Me.ComboBox1.Items.Clear()
+        With Me.ComboBox1.Items
+            .Add("傳票編號") : .Add("傳票日期") : .Add("備註")
+        End With
+        Me.ComboBox1.Text = "傳票編號"
+        StartFlage = False
+        重新整理()
+        顯示傳票(清單移動(dgListGrid, 2, MyIDFieldName))
+    End Sub
+
+    ''' <summary>
+    ''' 載入該編號的傳票與明細 (無此編號時為空白)，繫結輸入欄位，回到瀏覽狀態的按鈕。
+    ''' </summary>
+    Sub 顯示傳票(ByVal ID As String)
+        MyID = ID
+        FDs = New DataSet
+        FMainDa = 建立Adapter("SELECT * FROM " & MyTableName & " WHERE " & MyIDFieldName & "=@p0", FConnection, ID)
+        FDetilAd = 建立Adapter("SELECT * FROM " & FDetialTableName & " WHERE " & FDetialIDFieldName & "=@p0 ORDER BY ItemNo", FConnection, ID)
+        FMainDa.Fill(FDs, "Main")
+        FDetilAd.Fill(FDs, "Details")
+        Ds = FDs
+        FBindingSource = New BindingSource(FDs, "Main")
+        繫結欄位(FBindingSource, txtID, "SubpoenaNo", txtBOX1, "AccNo", txtBOX2, "SubpoenaType", MaskedTextBox1, "SubpoenaDate",
+                 txtBOX4, "AccountandUser", txtBOX5, "Explain",
+                 TxtCreateUser, "CreateUser", txtCreateDate, "CreateDate", txtModifyUser, "ModifyUser", txtModifyDate, "ModifyDate")
+        ComboBox4.DataBindings.Clear()
+        ComboBox4.DataBindings.Add("SelectedIndex", FBindingSource, "InsAndOutAcc", True, DataSourceUpdateMode.OnPropertyChanged)
+        CheckBox1.DataBindings.Clear()
+        CheckBox1.DataBindings.Add("Checked", FBindingSource, "ApproveFlag", True, DataSourceUpdateMode.Never)
+        ' Mono 的 DataGridView 在空白清單上若有新增列，之後加入的明細會漏列：有明細後 (重算借貸) 才開新增列
+        DGDetails.AllowUserToAddRows = FDs.Tables("Details").Rows.Count > 0
+        DGDetails.DataSource = FDs.Tables("Details")
+        bnPosition.Text = MyID
+        重算借貸()
+        SetButtons()
+    End Sub
+
+    ''' <summary>
+    ''' 借貸平衡檢查 讀明細表格的列 (最後一列為新增列)；尚無明細時不可存檔。
+    ''' </summary>
+    Sub 重算借貸()
+        If Me.DGDetails.Rows.Count = 0 Then
+            Me.Label2.Text = "" : Me.LabSumTotal.Text = "" : Me.LabReturnSum.Text = ""
+            Me.bnSave.Enabled = False
+            Exit Sub
+        End If
+        Me.DGDetails.AllowUserToAddRows = True
+        AfterOpenMdb()
+    End Sub
+
+    Public Sub SetButtons()
+        設定工具列(Me.BindingNavigator1, FStatus, MyID <> "", FAllowAddNew, FAllowEdit, FAllowPrint)
+        Me.bnSave.Visible = FStatus <> "0"
+        Me.bnCancel.Visible = FStatus <> "0"
+        Me.DGDetails.ReadOnly = FStatus = "0"
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, ComboBox1.Click, DateTimePicker1.ValueChanged
+        重新整理()
+    End Sub
+
+    '清單點選 顯示該傳票
+    Private Sub dgListGrid_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgListGrid.DoubleClick, dgListGrid.CellContentClick
+        If FStatus <> "0" Or dgListGrid.CurrentRow Is Nothing Then Exit Sub
+        顯示傳票(NoNull(dgListGrid.CurrentRow.Cells(MyIDFieldName).Value))
+    End Sub
+
+    '明細輸入時 借貸切換與科目分頁
+    Private Sub DGDetails_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles DGDetails.EditingControlShowing
+        RemoveHandler e.Control.KeyPress, AddressOf ComBo_KeyPress
+        AddHandler e.Control.KeyPress, AddressOf ComBo_KeyPress
+    End Sub
+
+    '明細異動後重算借貸
+    Private Sub DGDetails_CellValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGDetails.CellValueChanged, DGDetails.UserDeletedRow
+        If FStatus <> "0" Then 重算借貸()
+    End Sub
+
+    Private Sub bnAddNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnAddNew.Click
+        If BeforeAddNew() = False Then Exit Sub
+        OID = MyID
+        顯示傳票("")
+        Dim Row As DataRow = FDs.Tables("Main").NewRow
+        Row("SubpoenaDate") = Val(Format(Now, "yyyyMMdd"))
+        Row("InsAndOutAcc") = 0
+        Row("ApproveFlag") = 0
+        FDs.Tables("Main").Rows.Add(Row)
+        ' GetNewId 依畫面上的傳票日期編號
+        Row("SubpoenaNo") = GetNewId()
+        FBindingSource.ResetBindings(False)
+        MyID = Row("SubpoenaNo")
+        FStatus = "1" : beAddNew = True
+        SetButtons()
+        重算借貸()
+        Me.TabControl1.SelectedTab = Me.TabPage3
+    End Sub
+
+    Private Sub bnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnEdit.Click
+        If BeforeEdit() = False Then Exit Sub
+        OID = MyID
+        FStatus = "2" : beEdit = True
+        SetButtons()
+        重算借貸()
+        Me.TabControl1.SelectedTab = Me.TabPage3
+    End Sub
+
+    Private Sub bnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnDelete.Click
+        If BeforeDelete() = False Then Exit Sub
+        If MsgBox("確定要刪除傳票 " & MyID & " 及其明細嗎?", vbYesNo) = vbNo Then Exit Sub
+        For Each Row As DataRow In FDs.Tables("Details").Rows
+            Row.Delete()
+        Next
+        FDs.Tables("Main").Rows(0).Delete()
+        FDetilAd.Update(FDs, "Details")
+        FMainDa.Update(FDs, "Main")
+        重新整理()
+        顯示傳票(清單移動(dgListGrid, 2, MyIDFieldName))
+    End Sub
+
+    Private Sub bnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnSave.Click
+        寫回欄位(FBindingSource)
+        DGDetails.EndEdit()
+        Me.BindingContext(FDs.Tables("Details")).EndCurrentEdit()
+        FBindingSource.EndEdit()
+        ' 借貸不平衡時 借貸平衡檢查 已停用存檔
+        重算借貸()
+        If Me.bnSave.Enabled = False Then
+            MsgBox("不可存檔: " & Me.Label2.Text)
+            Exit Sub
+        End If
+        Dim Row As DataRow = FDs.Tables("Main").Rows(0)
+        記錄異動(Row, FStatus = "1")
+        For Each D As DataRow In FDs.Tables("Details").Rows
+            If D.RowState <> DataRowState.Deleted Then
+                D("SubpoenaNo") = Row("SubpoenaNo")
+                If IsDBNull(D("ItemNo")) Then D("ItemNo") = Val(NoNull(FDs.Tables("Details").Compute("MAX(ItemNo)", ""))) + 1
+            End If
+        Next
+        FMainDa.Update(FDs, "Main")
+        FDetilAd.Update(FDs, "Details")
+        FStatus = "0" : beAddNew = False : beEdit = False
+        重新整理()
+        顯示傳票(Row("SubpoenaNo"))
+    End Sub
+
+    Private Sub bnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnCancel.Click
+        DGDetails.CancelEdit()
+        FStatus = "0" : beAddNew = False : beEdit = False
+        顯示傳票(OID)
+    End Sub
+
+    Private Sub bnMoveFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMoveFirst.Click
+        顯示傳票(清單移動(dgListGrid, 0, MyIDFieldName))
+    End Sub
+    Private Sub bnMovePrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMovePrevious.Click
+        顯示傳票(清單移動(dgListGrid, -1, MyIDFieldName))
+    End Sub
+    Private Sub bnMoveNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMoveNext.Click
+        顯示傳票(清單移動(dgListGrid, 1, MyIDFieldName))
+    End Sub
+    Private Sub bnMoveLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMoveLast.Click
+        顯示傳票(清單移動(dgListGrid, 2, MyIDFieldName))
+    End Sub
+
+    '輸入傳票編號後按 Enter 查詢
+    Private Sub bnPosition_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles bnPosition.KeyPress
+        If e.KeyChar <> ChrW(Keys.Enter) Or FStatus <> "0" Then Exit Sub
+        e.Handled = True
+        If IsDBNull(SqlScalarFun("SELECT " & MyIDFieldName & " FROM " & MyTableName & " WHERE " & MyIDFieldName & "=@p0", bnPosition.Text.Trim)) Then
+            MsgBox("查無資料")
+        Else
+            顯示傳票(bnPosition.Text.Trim)
+        End If
+    End Sub
+
+    '顯示/隱藏清單
+    Private Sub bnList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnList.Click
+        Me.SplitContainer1.Panel1Collapsed = Not Me.SplitContainer1.Panel1Collapsed
+    End Sub
+
+    Private Sub bnApplyfor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnApplyfor.Click
+        申請()
+    End Sub
+
+    '核准或取消核准，只有總監督可以
+    Private Sub bnApprov_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnApprov.Click
+        If M001_StarModule.UserName = "總監督" Or M001_StarModule.UserName = "总监督" Or M001_StarModule.UserName = "admin" Then
+            SqlCommandFun("UPDATE " & MyTableName & " SET ApproveFlag=@p0 WHERE " & MyIDFieldName & "=@p1", If(CheckBox1.Checked, 0, -1), MyID)
+            顯示傳票(MyID)
+        Else
+            MsgBox("您不可核准傳票，請洽總監督。", MsgBoxStyle.OkOnly)
+        End If
+    End Sub
+
+    Private Sub bnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnExit.Click
+        Me.Close()
+    End Sub
+#End Region
 End Class
 #Region "     日曆欄       "
 Public Class CalendarColumn1    '//用來顯示行事曆
