@@ -12,7 +12,7 @@ CREATE TABLE EL17A (EL17A0 VARCHAR(20), EL17A2 NVARCHAR(50), EL17A13 VARCHAR(20)
 CREATE TABLE D001_AccountingSubject (AccountCode VARCHAR(20) PRIMARY KEY, AccountTitle NVARCHAR(50), LendingType INT, ControlSubject INT, SubjectType INT);
 
 -- 會計傳票
-CREATE TABLE D004_Subpoena_Main (SubpoenaNo VARCHAR(20) PRIMARY KEY, SubpoenaDate INT, SubpoenaType NVARCHAR(20), AccNo VARCHAR(20), AccountandUser NVARCHAR(50), Explain NVARCHAR(200), InsAndOutAcc INT, ApproveFlag INT, CreateUser NVARCHAR(50), CreateDate DATETIME, ModifyUser NVARCHAR(50), ModifyDate DATETIME);
+CREATE TABLE D004_Subpoena_Main (SubpoenaNo VARCHAR(20) PRIMARY KEY, SubpoenaDate INT, SubpoenaType NVARCHAR(20), AccNo VARCHAR(20), AccountandUser NVARCHAR(50), Explain NVARCHAR(200), InsAndOutAcc INT, ApproveFlag INT DEFAULT 0, CreateUser NVARCHAR(50), CreateDate DATETIME, ModifyUser NVARCHAR(50), ModifyDate DATETIME);
 CREATE TABLE D004_Subpoena_Details (ItemNo INT, SubjectCode VARCHAR(20), SubjectName NVARCHAR(50), Borrow NVARCHAR(2), Amount FLOAT, Explain NVARCHAR(200), SubpoenaNo VARCHAR(20), PRIMARY KEY (SubpoenaNo, ItemNo));
 
 -- 年度結轉：已結轉的年度，與各科目各方結轉到下一年度的金額

@@ -37,9 +37,10 @@ Public MustInherit Class DatabaseTest
 
     ''' <summary>
     ''' Runs the action and closes the first modal dialog it shows (the report viewer or a message
-    ''' box), returning the report that the viewer showed or the message box's text.
+    ''' box, answered with Answer when given; the message dialog F004 is confirmed), returning the report that the viewer showed or the
+    ''' message box's text.
     ''' </summary>
-    Protected Function CloseDialog(ByVal Action As Action) As Object
+    Protected Function CloseDialog(ByVal Action As Action, Optional ByVal Answer As DialogResult = DialogResult.None) As Object
         Dim Shown As Object = Nothing
         Using Ticker As New Timer With {.Interval = 50}
             AddHandler Ticker.Tick,
@@ -49,10 +50,13 @@ Public MustInherit Class DatabaseTest
                         Ticker.Stop()
                         If TypeOf Dialog Is Frm_DeliveryReport2 Then
                             Shown = CType(Dialog, Frm_DeliveryReport2).CrystalReportViewer1.ReportSource
+                        ElseIf TypeOf Dialog Is F004_新增留言 Then
+                            Shown = CType(Dialog, F004_新增留言).TextBox1.Text
                         Else
                             Shown = Dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialog)
                         End If
-                        Dialog.Close()
+                        Dim Choice As Button = Dialog.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = Answer)
+                        If Choice Is Nothing Then Dialog.Close() Else Choice.PerformClick()
                         Exit For
                     Next
                 End Sub
