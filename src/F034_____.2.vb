@@ -37,7 +37,7 @@ Partial Public Class F034_刀模管理
         Me.bnApprov.Enabled = (Me.FStatus = "0") And (MyID <> Nothing) And (AllowEdit)
     End Sub
 
-    Private Sub frmBase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmBase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The status is set before the first SetButtons call, so the form opens with browse-state
         ' buttons.
         Me.MyTableStatus = "0"
@@ -81,6 +81,8 @@ Partial Public Class F034_刀模管理
             ' This setter calls SetButtons at once, so the print permission takes effect without
             ' another refresh.
             AllowPrint = True
+            AllowAddNew = True
+            AllowEdit = True
             StartFlage = True
 
             ' The pages are removed by key, leaving only the remaining tab for input.
@@ -414,7 +416,7 @@ Partial Public Class F034_刀模管理
     ''' </summary>
     Sub 顯示記錄(ByVal ID As String)
         MyID = ID
-        載入記錄(FMainDa, FDs.Tables(MyTableName), ID)
+        載入記錄(FMainDa, MyBS, ID)
         清單定位(Me.dgListGrid, Me.BindingNavigator1, MyIDFieldName, ID)
         mblnPhotoExist = 載入照片(Me.TextBox8.Text, Me.picSrc2)
         PhotoAdjustment(Me.picDst2, Me.picSrc2, Me.imgView2, mblnPhotoExist)
@@ -434,6 +436,66 @@ Partial Public Class F034_刀模管理
         Dim LastNo As String = NoNull(SqlScalarFun("SELECT MAX(" & MyIDFieldName & ") FROM " & MyTableName & " WHERE " & MyIDFieldName & " LIKE @p0", FristNoTxt & "%"))
         Return FristNoTxt & Format(Val(Mid(LastNo, FristNoTxt.Length + 1)) + 1, "0000")
     End Function
+#End Region
+
+#Region "事件"
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click, CombSort.Click
+        重新整理()
+    End Sub
+
+    Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtID.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7.KeyPress, TextBox8.KeyPress
+        下一欄(sender, e)
+    End Sub
+
+    Private Sub bnAddNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnAddNew.Click
+        If BeforeAddNew() = False Then Exit Sub
+        If IdType = 0 Then 新增記錄(MyBS, MyIDFieldName, GetNewId()) Else 新增記錄(MyBS)
+        設定狀態("1")
+    End Sub
+
+    Private Sub bnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnEdit.Click
+        設定狀態("2")
+    End Sub
+
+    Private Sub bnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnSave.Click
+        If 存檔記錄(MyBS, FStatus = "1", FMainDa, FDs.Tables(MyTableName)) Then
+            重新整理()
+            顯示記錄(Me.txtID.Text)
+        End If
+    End Sub
+
+    Private Sub bnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnCancel.Click
+        MyBS.CancelEdit()
+        FDs.RejectChanges()
+        顯示記錄(MyID)
+    End Sub
+
+    Private Sub bnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnDelete.Click
+        If 刪除記錄(MyBS, MyID, FMainDa, FDs.Tables(MyTableName)) Then
+            重新整理()
+            最後一筆()
+        End If
+    End Sub
+
+    Private Sub bnMove_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMoveFirst.Click, bnMovePrevious.Click, bnMoveNext.Click, bnMoveLast.Click
+        顯示記錄(清單移動(Me.dgListGrid, 移動方向(sender), MyIDFieldName))
+    End Sub
+
+    Private Sub bnPosition_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles bnPosition.KeyPress
+        If e.KeyChar = ChrW(Keys.Enter) Then 顯示記錄(Me.bnPosition.Text.Trim)
+    End Sub
+
+    Private Sub dgListGrid_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgListGrid.CellContentClick
+        If e.RowIndex >= 0 And FStatus = "0" Then 顯示記錄(NoNull(Me.dgListGrid.Rows(e.RowIndex).Cells(MyIDFieldName).Value))
+    End Sub
+
+    Private Sub bnList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnList.Click
+        切換清單(Me.SplitContainer1)
+    End Sub
+
+    Private Sub bnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnExit.Click
+        Me.Close()
+    End Sub
 #End Region
 
 End Class

@@ -141,12 +141,17 @@ Module M004_記錄畫面
     End Function
 
     ''' <summary>
-    ''' 以 ID 重新載入 Da 的記錄到 Table (Da 的語法以 @p0 取 ID)，傳回是否找到。
+    ''' 以 ID 重新載入 Da 的記錄到 Bs 的資料表 (Da 的語法以 @p0 取 ID)，傳回是否找到；找不到時清空繫結的欄位。
     ''' </summary>
-    Public Function 載入記錄(ByVal Da As SqlDataAdapter, ByVal Table As DataTable, ByVal ID As String) As Boolean
+    Public Function 載入記錄(ByVal Da As SqlDataAdapter, ByVal Bs As BindingSource, ByVal ID As String) As Boolean
+        Dim Table As DataTable = CType(Bs.List, DataView).Table
         Table.Clear()
         Da.SelectCommand.Parameters("@p0").Value = ID
-        Return Da.Fill(Table) > 0
+        If Da.Fill(Table) > 0 Then Return True
+        For Each Item As Binding In Bs.CurrencyManager.Bindings
+            Item.Control.Text = ""
+        Next
+        Return False
     End Function
 
     ''' <summary>
@@ -154,6 +159,7 @@ Module M004_記錄畫面
     ''' </summary>
     Public Sub 清單定位(ByVal Grid As DataGridView, ByVal Nav As ToolStrip, ByVal IDField As String, ByVal ID As String)
         Nav.Items("bnPosition").Text = ID
+        Nav.PerformLayout()     'Mono 依文字重算 bnPosition 的寬度
         For Each Row As DataGridViewRow In Grid.Rows
             If NoNull(Row.Cells(IDField).Value) = ID Then Grid.CurrentCell = Row.Cells(IDField)
         Next
@@ -172,11 +178,12 @@ Module M004_記錄畫面
     End Function
 
     ''' <summary>
-    ''' 照片檔存在時載入 picSrc (picSrc 隨照片調整大小)，傳回照片是否存在。
+    ''' 照片檔存在時載入 picSrc，並讓 picSrc 的大小等於照片大小 (PhotoAdjustment 以它計算比例)；傳回照片是否存在。
     ''' </summary>
     Public Function 載入照片(ByVal 路徑 As String, ByVal picSrc As PictureBox) As Boolean
         If 路徑 = "" OrElse Not IO.File.Exists(路徑) Then Return False
         picSrc.Load(路徑)
+        picSrc.Size = picSrc.Image.Size
         Return True
     End Function
 
@@ -213,12 +220,13 @@ Module M004_記錄畫面
     ''' 在 Bs 加入一筆記錄，依 (欄位名稱, 值) 成對填入起始值。
     ''' </summary>
     Public Sub 新增記錄(ByVal Bs As BindingSource, ByVal ParamArray Pairs As Object())
-        Dim View As DataRowView = CType(Bs.AddNew(), DataRowView)
+        Dim Table As DataTable = CType(Bs.List, DataView).Table
+        Dim Row As DataRow = Table.NewRow()
         For i As Integer = 0 To Pairs.Length - 1 Step 2
-            View(Pairs(i)) = Pairs(i + 1)
+            Row(Pairs(i)) = Pairs(i + 1)
         Next
-        Bs.EndEdit()
-        Bs.ResetCurrentItem()
+        Table.Rows.Add(Row)
+        Bs.Position = Bs.Count - 1
     End Sub
 
     ''' <summary>
@@ -237,9 +245,12 @@ Module M004_記錄畫面
     End Function
 
     ''' <summary>
-    ''' 結束 Bs 目前記錄的編輯，記下異動者與時間，再依 (Adapter, 資料表) 成對寫回資料庫。
+    ''' 將繫結欄位的內容寫入 Bs 目前的記錄 (還沒離開的欄位也寫入)，記下異動者與時間，再依 (Adapter, 資料表) 成對寫回資料庫。
     ''' </summary>
     Public Function 存檔記錄(ByVal Bs As BindingSource, ByVal IsNew As Boolean, ByVal ParamArray Pairs As Object()) As Boolean
+        For Each Item As Binding In Bs.CurrencyManager.Bindings
+            Item.WriteValue()
+        Next
         Bs.EndEdit()
         記錄異動(CType(Bs.Current, DataRowView).Row, IsNew)
         Return 更新資料(Pairs)

@@ -18,8 +18,15 @@ CREATE TABLE D004_Subpoena_Details (ItemNo INT, SubjectCode VARCHAR(20), Subject
 -- 年度結轉：已結轉的年度，與各科目各方結轉到下一年度的金額
 CREATE TABLE D005_YearClosing (ClosingYear INT, AccountCode VARCHAR(20), Borrow NVARCHAR(2), Amount FLOAT, PRIMARY KEY (ClosingYear, AccountCode, Borrow));
 
--- 進貨
-CREATE TABLE D010_PurchaseManagement_Main (PurchaseNo VARCHAR(20) PRIMARY KEY, PurchaseCondition NVARCHAR(20));
+-- 進貨 (PurchaseControlDate 為 yyyyMMdd 數字) 與其明細
+CREATE TABLE D010_PurchaseManagement_Main (PurchaseNo VARCHAR(20) PRIMARY KEY, PurchaseCondition NVARCHAR(20), PurchaseControlDate INT, PurchaseType NVARCHAR(20), FactoryName NVARCHAR(100), PayingUpMonth VARCHAR(10), TaxRate FLOAT, Explain NVARCHAR(200), InvoiceCondition NVARCHAR(20), InvoiceNo VARCHAR(20), TaxCategory NVARCHAR(20), InvoiceAmount FLOAT, TaxAmount FLOAT, InvoiceGrandTotal FLOAT, CreateUser NVARCHAR(50), CreateDate DATETIME, ModifyUser NVARCHAR(50), ModifyDate DATETIME);
+CREATE TABLE D010_PurchaseManagement_Details (PurchaseNo VARCHAR(20), ItemNo INT, ProductNo VARCHAR(20), ProductName NVARCHAR(100), Quantity FLOAT, UnitPrice FLOAT, Amount FLOAT, PRIMARY KEY (PurchaseNo, ItemNo));
+
+-- 產品基本資料 (PhotoPath 為照片檔路徑)
+CREATE TABLE D011_Product (ProductNo VARCHAR(20) PRIMARY KEY, ProductName NVARCHAR(100), Specification NVARCHAR(100), Unit NVARCHAR(10), Remark NVARCHAR(200), PhotoPath NVARCHAR(260), CreateUser NVARCHAR(50), CreateDate DATETIME, ModifyUser NVARCHAR(50), ModifyDate DATETIME);
+
+-- 刀模 (PhotoPath 為照片檔路徑)
+CREATE TABLE D012_TmManager (TmNo VARCHAR(20) PRIMARY KEY, TmStyle NVARCHAR(50), ProductNo VARCHAR(20), ProductName NVARCHAR(100), FactoryName NVARCHAR(100), StoragePlace NVARCHAR(50), Remark NVARCHAR(200), PhotoPath NVARCHAR(260), CreateUser NVARCHAR(50), CreateDate DATETIME, ModifyUser NVARCHAR(50), ModifyDate DATETIME);
 
 -- 使用者權限與留言
 CREATE TABLE A000_UserAdmission (UserName NVARCHAR(50), ProgramName NVARCHAR(50), iAddNew INT, iWrite INT, iDelete INT, iPrint INT, PRIMARY KEY (UserName, ProgramName));
