@@ -416,10 +416,8 @@ Partial Public Class F034_刀模管理
     ''' </summary>
     Sub 顯示記錄(ByVal ID As String)
         MyID = ID
-        載入記錄(FMainDa, MyBS, ID)
-        清單定位(Me.dgListGrid, Me.BindingNavigator1, MyIDFieldName, ID)
-        mblnPhotoExist = 載入照片(Me.TextBox8.Text, Me.picSrc2)
-        PhotoAdjustment(Me.picDst2, Me.picSrc2, Me.imgView2, mblnPhotoExist)
+        載入記錄(FMainDa, MyBS, ID, Me.dgListGrid, Me.BindingNavigator1, MyIDFieldName)
+        mblnPhotoExist = 顯示照片(Me.TextBox8.Text, Me.picDst2, Me.picSrc2, Me.imgView2)
         設定狀態("0")
     End Sub
 

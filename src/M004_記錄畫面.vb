@@ -141,29 +141,26 @@ Module M004_記錄畫面
     End Function
 
     ''' <summary>
-    ''' 以 ID 重新載入 Da 的記錄到 Bs 的資料表 (Da 的語法以 @p0 取 ID)，傳回是否找到；找不到時清空繫結的欄位。
+    ''' 以 ID 重新載入 Da 的記錄到 Bs 的資料表 (Da 的語法以 @p0 取 ID)，找不到時清空繫結的欄位；
+    ''' 工具列的 bnPosition 顯示 ID，清單選到 IDField 為 ID 的列。傳回是否找到。
     ''' </summary>
-    Public Function 載入記錄(ByVal Da As SqlDataAdapter, ByVal Bs As BindingSource, ByVal ID As String) As Boolean
+    Public Function 載入記錄(ByVal Da As SqlDataAdapter, ByVal Bs As BindingSource, ByVal ID As String, ByVal Grid As DataGridView, ByVal Nav As ToolStrip, ByVal IDField As String) As Boolean
         Dim Table As DataTable = CType(Bs.List, DataView).Table
         Table.Clear()
         Da.SelectCommand.Parameters("@p0").Value = ID
-        If Da.Fill(Table) > 0 Then Return True
-        For Each Item As Binding In Bs.CurrencyManager.Bindings
-            Item.Control.Text = ""
-        Next
-        Return False
-    End Function
-
-    ''' <summary>
-    ''' 工具列的 bnPosition 顯示 ID，清單選到 IDField 為 ID 的列。
-    ''' </summary>
-    Public Sub 清單定位(ByVal Grid As DataGridView, ByVal Nav As ToolStrip, ByVal IDField As String, ByVal ID As String)
+        Dim Found As Boolean = Da.Fill(Table) > 0
+        If Not Found Then
+            For Each Item As Binding In Bs.CurrencyManager.Bindings
+                Item.Control.Text = ""
+            Next
+        End If
         Nav.Items("bnPosition").Text = ID
         Nav.PerformLayout()     'Mono 依文字重算 bnPosition 的寬度
         For Each Row As DataGridViewRow In Grid.Rows
             If NoNull(Row.Cells(IDField).Value) = ID Then Grid.CurrentCell = Row.Cells(IDField)
         Next
-    End Sub
+        Return Found
+    End Function
 
     ''' <summary>
     ''' 移動按鈕的方向，供 清單移動 使用：第一 0、上一 -1、下一 1、最後 2。
@@ -178,13 +175,17 @@ Module M004_記錄畫面
     End Function
 
     ''' <summary>
-    ''' 照片檔存在時載入 picSrc，並讓 picSrc 的大小等於照片大小 (PhotoAdjustment 以它計算比例)；傳回照片是否存在。
+    ''' 照片檔存在時載入 picSrc2 (大小等於照片大小，PhotoAdjustment 以它計算比例)，再經 PhotoAdjustment 顯示；
+    ''' 傳回照片是否存在。
     ''' </summary>
-    Public Function 載入照片(ByVal 路徑 As String, ByVal picSrc As PictureBox) As Boolean
-        If 路徑 = "" OrElse Not IO.File.Exists(路徑) Then Return False
-        picSrc.Load(路徑)
-        picSrc.Size = picSrc.Image.Size
-        Return True
+    Public Function 顯示照片(ByVal 路徑 As String, ByVal picDst2 As PictureBox, ByVal picSrc2 As PictureBox, ByVal imgView2 As PictureBox) As Boolean
+        Dim PhotoExist As Boolean = 路徑 <> "" AndAlso IO.File.Exists(路徑)
+        If PhotoExist Then
+            picSrc2.Load(路徑)
+            picSrc2.Size = picSrc2.Image.Size
+        End If
+        PhotoAdjustment(picDst2, picSrc2, imgView2, PhotoExist)
+        Return PhotoExist
     End Function
 
     ''' <summary>
