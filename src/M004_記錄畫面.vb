@@ -246,14 +246,21 @@ Module M004_記錄畫面
     End Function
 
     ''' <summary>
-    ''' 將繫結欄位的內容寫入 Bs 目前的記錄 (還沒離開的欄位也寫入)，記下異動者與時間，再依 (Adapter, 資料表) 成對寫回資料庫。
+    ''' 將繫結欄位的內容寫入 Bs 目前的記錄 (還沒離開的欄位也寫入)，並記下異動者與時間。
     ''' </summary>
-    Public Function 存檔記錄(ByVal Bs As BindingSource, ByVal IsNew As Boolean, ByVal ParamArray Pairs As Object()) As Boolean
+    Public Sub 寫入記錄(ByVal Bs As BindingSource, ByVal IsNew As Boolean)
         For Each Item As Binding In Bs.CurrencyManager.Bindings
             Item.WriteValue()
         Next
         Bs.EndEdit()
         記錄異動(CType(Bs.Current, DataRowView).Row, IsNew)
+    End Sub
+
+    ''' <summary>
+    ''' 寫入記錄 後依 (Adapter, 資料表) 成對寫回資料庫。
+    ''' </summary>
+    Public Function 存檔記錄(ByVal Bs As BindingSource, ByVal IsNew As Boolean, ByVal ParamArray Pairs As Object()) As Boolean
+        寫入記錄(Bs, IsNew)
         Return 更新資料(Pairs)
     End Function
 
