@@ -150,23 +150,26 @@ Module M004_記錄畫面
     End Function
 
     ''' <summary>
-    ''' 以 ID 重新載入 Da 的記錄到 Table (Da 的語法以 @p0 取 ID)，傳回是否找到。
+    ''' 以 ID 重新載入 Da 的記錄到 Bs 的資料表 (Da 的語法以 @p0 取 ID)，找不到時清空繫結的欄位；
+    ''' 工具列的 bnPosition 顯示 ID，清單選到 IDField 為 ID 的列。傳回是否找到。
     ''' </summary>
-    Public Function 載入記錄(ByVal Da As SqlDataAdapter, ByVal Table As DataTable, ByVal ID As String) As Boolean
+    Public Function 載入記錄(ByVal Da As SqlDataAdapter, ByVal Bs As BindingSource, ByVal ID As String, ByVal Grid As DataGridView, ByVal Nav As ToolStrip, ByVal IDField As String) As Boolean
+        Dim Table As DataTable = CType(Bs.List, DataView).Table
         Table.Clear()
         Da.SelectCommand.Parameters("@p0").Value = ID
-        Return Da.Fill(Table) > 0
-    End Function
-
-    ''' <summary>
-    ''' 工具列的 bnPosition 顯示 ID，清單選到 IDField 為 ID 的列。
-    ''' </summary>
-    Public Sub 清單定位(ByVal Grid As DataGridView, ByVal Nav As ToolStrip, ByVal IDField As String, ByVal ID As String)
+        Dim Found As Boolean = Da.Fill(Table) > 0
+        If Not Found Then
+            For Each Item As Binding In Bs.CurrencyManager.Bindings
+                Item.Control.Text = ""
+            Next
+        End If
         Nav.Items("bnPosition").Text = ID
+        Nav.PerformLayout()     'Mono 依文字重算 bnPosition 的寬度
         For Each Row As DataGridViewRow In Grid.Rows
             If NoNull(Row.Cells(IDField).Value) = ID Then Grid.CurrentCell = Row.Cells(IDField)
         Next
-    End Sub
+        Return Found
+    End Function
 
     ''' <summary>
     ''' 移動按鈕的方向，供 清單移動 使用：第一 0、上一 -1、下一 1、最後 2。
@@ -181,12 +184,17 @@ Module M004_記錄畫面
     End Function
 
     ''' <summary>
-    ''' 照片檔存在時載入 picSrc (picSrc 隨照片調整大小)，傳回照片是否存在。
+    ''' 照片檔存在時載入 picSrc2 (大小等於照片大小，PhotoAdjustment 以它計算比例)，再經 PhotoAdjustment 顯示；
+    ''' 傳回照片是否存在。
     ''' </summary>
-    Public Function 載入照片(ByVal 路徑 As String, ByVal picSrc As PictureBox) As Boolean
-        If 路徑 = "" OrElse Not IO.File.Exists(路徑) Then Return False
-        picSrc.Load(路徑)
-        Return True
+    Public Function 顯示照片(ByVal 路徑 As String, ByVal picDst2 As PictureBox, ByVal picSrc2 As PictureBox, ByVal imgView2 As PictureBox) As Boolean
+        Dim PhotoExist As Boolean = 路徑 <> "" AndAlso IO.File.Exists(路徑)
+        If PhotoExist Then
+            picSrc2.Load(路徑)
+            picSrc2.Size = picSrc2.Image.Size
+        End If
+        PhotoAdjustment(picDst2, picSrc2, imgView2, PhotoExist)
+        Return PhotoExist
     End Function
 
     ''' <summary>
@@ -222,12 +230,13 @@ Module M004_記錄畫面
     ''' 在 Bs 加入一筆記錄，依 (欄位名稱, 值) 成對填入起始值。
     ''' </summary>
     Public Sub 新增記錄(ByVal Bs As BindingSource, ByVal ParamArray Pairs As Object())
-        Dim View As DataRowView = CType(Bs.AddNew(), DataRowView)
+        Dim Table As DataTable = CType(Bs.List, DataView).Table
+        Dim Row As DataRow = Table.NewRow()
         For i As Integer = 0 To Pairs.Length - 1 Step 2
-            View(Pairs(i)) = Pairs(i + 1)
+            Row(Pairs(i)) = Pairs(i + 1)
         Next
-        Bs.EndEdit()
-        Bs.ResetCurrentItem()
+        Table.Rows.Add(Row)
+        Bs.Position = Bs.Count - 1
     End Sub
 
     ''' <summary>
@@ -246,11 +255,21 @@ Module M004_記錄畫面
     End Function
 
     ''' <summary>
-    ''' 結束 Bs 目前記錄的編輯，記下異動者與時間，再依 (Adapter, 資料表) 成對寫回資料庫。
+    ''' 將繫結欄位的內容寫入 Bs 目前的記錄 (還沒離開的欄位也寫入)，並記下異動者與時間。
     ''' </summary>
-    Public Function 存檔記錄(ByVal Bs As BindingSource, ByVal IsNew As Boolean, ByVal ParamArray Pairs As Object()) As Boolean
+    Public Sub 寫入記錄(ByVal Bs As BindingSource, ByVal IsNew As Boolean)
+        For Each Item As Binding In Bs.CurrencyManager.Bindings
+            Item.WriteValue()
+        Next
         Bs.EndEdit()
         記錄異動(CType(Bs.Current, DataRowView).Row, IsNew)
+    End Sub
+
+    ''' <summary>
+    ''' 寫入記錄 後依 (Adapter, 資料表) 成對寫回資料庫。
+    ''' </summary>
+    Public Function 存檔記錄(ByVal Bs As BindingSource, ByVal IsNew As Boolean, ByVal ParamArray Pairs As Object()) As Boolean
+        寫入記錄(Bs, IsNew)
         Return 更新資料(Pairs)
     End Function
 
