@@ -36,9 +36,9 @@ Public MustInherit Class DatabaseTest
     End Sub
 
     ''' <summary>
-    ''' Runs the action and closes the first modal dialog it shows (the report viewer or a message
-    ''' box, answered with Answer when given; the message dialog F004 is confirmed), returning the report that the viewer showed or the
-    ''' message box's text.
+    ''' Runs the action and closes the first modal dialog it shows: the report viewer, a message box
+    ''' (answered with Answer when given) or F004 (confirmed). Returns the report that the viewer
+    ''' showed, the message box's text or F004's message.
     ''' </summary>
     Protected Function CloseDialog(ByVal Action As Action, Optional ByVal Answer As DialogResult = DialogResult.None) As Object
         Dim Shown As Object = Nothing
@@ -48,14 +48,15 @@ Public MustInherit Class DatabaseTest
                     For Each Dialog As Form In Application.OpenForms
                         If Not Dialog.Modal Then Continue For
                         Ticker.Stop()
+                        Dim Choice As Button = Dialog.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = Answer.ToString())
                         If TypeOf Dialog Is Frm_DeliveryReport2 Then
                             Shown = CType(Dialog, Frm_DeliveryReport2).CrystalReportViewer1.ReportSource
                         ElseIf TypeOf Dialog Is F004_新增留言 Then
                             Shown = CType(Dialog, F004_新增留言).TextBox1.Text
+                            Choice = CType(Dialog, F004_新增留言).OK_Button
                         Else
                             Shown = Dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialog)
                         End If
-                        Dim Choice As Button = Dialog.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = Answer)
                         If Choice Is Nothing Then Dialog.Close() Else Choice.PerformClick()
                         Exit For
                     Next

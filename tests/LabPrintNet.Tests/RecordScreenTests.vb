@@ -1,0 +1,150 @@
+Imports LabPrintNet
+
+Public Class RecordScreenTests
+    Inherits DatabaseTest
+
+    Private Shared Sub Click(ByVal Nav As BindingNavigator, ByVal Button As String)
+        Nav.Items(Button).PerformClick()
+    End Sub
+
+    Private Shared Function Listed(ByVal Grid As DataGridView, ByVal Column As String) As String()
+        Return Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) NoNull(r.Cells(Column).Value)).ToArray()
+    End Function
+
+    Private Shared Function PhotoFile() As String
+        Dim Path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
+        Using Photo As New Bitmap(400, 300)
+            Photo.Save(Path, Imaging.ImageFormat.Png)
+        End Using
+        Return Path
+    End Function
+
+    ''' <summary>
+    ''' A new mold is numbered TM0001, then TM0002; saved, it is listed and shown with its photo.
+    ''' </summary>
+    <Fact>
+    Public Sub Mold_AddedSavedListedAndShownWithItsPhoto()
+        Dim Photo As String = PhotoFile()
+        Using Frm As New F034_刀模管理
+            Frm.Show()
+            Click(Frm.BindingNavigator1, "bnAddNew")
+            Assert.Equal("TM0001", Frm.txtID.Text)
+            Frm.TextBox4.Text = "紙盒A"
+            Frm.TextBox8.Text = Photo
+            Click(Frm.BindingNavigator1, "bnSave")
+            Assert.Equal({"TM0001"}, Listed(Frm.dgListGrid, "TmNo"))
+            Assert.Equal("紙盒A", SqlScalarFun("SELECT ProductName FROM D012_TmManager WHERE TmNo='TM0001'"))
+            Assert.True(Frm.imgView2.Visible)
+
+            Click(Frm.BindingNavigator1, "bnAddNew")
+            Assert.Equal("TM0002", Frm.txtID.Text)
+            Frm.TextBox8.Text = "/nowhere/none.png"
+            Click(Frm.BindingNavigator1, "bnSave")
+            Assert.False(Frm.imgView2.Visible)
+        End Using
+        IO.File.Delete(Photo)
+    End Sub
+
+    ''' <summary>
+    ''' Browsing allows adding, editing and moving; adding and editing allow only save and cancel.
+    ''' </summary>
+    <Fact>
+    Public Sub Mold_ButtonsFollowTheStatus()
+        SqlCommandFun("INSERT INTO D012_TmManager (TmNo, ProductName) VALUES ('TM0001', '紙盒A')")
+        Using Frm As New F034_刀模管理
+            Frm.Show()
+            Dim Enabled = Function() String.Join(",", {"bnAddNew", "bnEdit", "bnDelete", "bnSave", "bnCancel", "bnMoveNext"}.Where(Function(b) Frm.BindingNavigator1.Items(b).Enabled))
+            Assert.Equal("bnAddNew,bnEdit,bnDelete,bnMoveNext", Enabled())
+            Click(Frm.BindingNavigator1, "bnEdit")
+            Assert.Equal("bnSave,bnCancel", Enabled())
+            Assert.False(Frm.TextBox4.ReadOnly)
+            Click(Frm.BindingNavigator1, "bnCancel")
+            Assert.True(Frm.TextBox4.ReadOnly)
+            Click(Frm.BindingNavigator1, "bnAddNew")
+            Assert.Equal("bnSave,bnCancel", Enabled())
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The list is sorted by the chosen field and filtered by a field's text; a number typed
+    ''' into the toolbar shows that mold; a mold is deleted once confirmed.
+    ''' </summary>
+    <Fact>
+    Public Sub Mold_ListSortedFilteredFoundAndDeleted()
+        SqlCommandFun("INSERT INTO D012_TmManager (TmNo, ProductName, FactoryName) VALUES ('TM0001', '紙盒C', '甲廠'), ('TM0002', '紙盒A', '乙廠'), ('TM0003', '紙盒B', '乙廠')")
+        Using Frm As New F034_刀模管理
+            Frm.Show()
+            Click(Frm.BindingNavigator1, "bnList")
+            Frm.CombSort.Text = "產品名稱"
+            Frm.Button1.PerformClick()
+            Assert.Equal({"TM0002", "TM0003", "TM0001"}, Listed(Frm.dgListGrid, "TmNo"))
+            Frm.ComboBox4.Text = "廠商"
+            Frm.ComboBox5.Text = "乙"
+            Frm.Button1.PerformClick()
+            Assert.Equal({"TM0002", "TM0003"}, Listed(Frm.dgListGrid, "TmNo"))
+
+            Frm.BindingNavigator1.Items("bnPosition").Text = "TM0001"
+            GetType(ToolStripTextBox).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm.BindingNavigator1.Items("bnPosition"), {New KeyPressEventArgs(ChrW(Keys.Enter))})
+            Assert.Equal("紙盒C", Frm.TextBox4.Text)
+            CloseDialog(Sub() Click(Frm.BindingNavigator1, "bnDelete"), DialogResult.No)
+            Assert.Equal(3, SqlScalarFun("SELECT COUNT(*) FROM D012_TmManager"))
+            CloseDialog(Sub() Click(Frm.BindingNavigator1, "bnDelete"), DialogResult.Yes)
+            Assert.Equal(0, SqlScalarFun("SELECT COUNT(*) FROM D012_TmManager WHERE TmNo='TM0001'"))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A product is added under the number typed; a number that exists is refused by the database,
+    ''' the screen says so and stays in adding.
+    ''' </summary>
+    <Fact>
+    Public Sub Product_AddedUnderItsNumberAndADuplicateRefused()
+        Using Frm As New F015_產品基本資料
+            Frm.Show()
+            Click(Frm.BindingNavigator1, "bnAddNew")
+            Frm.txtID.Text = "P001"
+            Frm.TextBox2.Text = "紙盒"
+            Click(Frm.BindingNavigator1, "bnSave")
+            Assert.Equal({"P001"}, Listed(Frm.dgListGrid, "ProductNo"))
+            Assert.Equal("紙盒", Frm.TextBox2.Text)
+            Assert.False(Frm.imgView2.Visible)
+
+            Click(Frm.BindingNavigator1, "bnAddNew")
+            Frm.txtID.Text = "P001"
+            Assert.StartsWith("存檔失敗", CStr(CloseDialog(Sub() Click(Frm.BindingNavigator1, "bnSave"))))
+            Assert.True(Frm.BindingNavigator1.Items("bnSave").Enabled)
+            Assert.Equal(1, SqlScalarFun("SELECT COUNT(*) FROM D011_Product"))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A purchase with two lines is numbered by its date, saved with its lines, listed in its
+    ''' date range and shown with its total; a line and then the whole purchase are deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub Purchase_SavedWithItsLinesThenALineAndThePurchaseDeleted()
+        Dim Today8 As String = Format(Now, "yyyyMMdd")
+        Using Frm As New F016_進貨管理
+            Frm.Show()
+            Click(Frm.BindingNavigator1, "bnAddNew")
+            Frm.TxtFactoryName.Text = "甲廠"
+            Dim Lines As DataTable = Frm.DGDetails.DataSource
+            Lines.Rows.Add(Nothing, Nothing, "P001", "紙盒", 10, 5, 50)
+            Lines.Rows.Add(Nothing, Nothing, "P002", "紙袋", 4, 2.5, 10)
+            Click(Frm.BindingNavigator1, "bnSave")
+            Assert.Equal({Today8 & "001"}, Listed(Frm.dgListGrid, "PurchaseNo"))
+            Assert.Equal("60", Frm.labSumTtotal.Text)
+            Assert.Equal(2, SqlScalarFun("SELECT COUNT(*) FROM D010_PurchaseManagement_Details WHERE PurchaseNo=@p0", Today8 & "001"))
+
+            Click(Frm.BindingNavigator1, "bnEdit")
+            Lines.Rows(0).Delete()
+            Click(Frm.BindingNavigator1, "bnSave")
+            Assert.Equal("10", Frm.labSumTtotal.Text)
+            Assert.Equal("P002", SqlScalarFun("SELECT ProductNo FROM D010_PurchaseManagement_Details"))
+
+            CloseDialog(Sub() Click(Frm.BindingNavigator1, "bnDelete"), DialogResult.Yes)
+            Assert.Empty(Listed(Frm.dgListGrid, "PurchaseNo"))
+            Assert.Equal(0, SqlScalarFun("SELECT COUNT(*) FROM D010_PurchaseManagement_Details"))
+        End Using
+    End Sub
+End Class
