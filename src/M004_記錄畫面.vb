@@ -31,13 +31,21 @@ Module M004_記錄畫面
     End Function
 
     ''' <summary>
-    ''' 依 (控制項, 欄位名稱) 成對繫結輸入欄位的 Text。
+    ''' 依 (控制項, 欄位名稱) 成對繫結輸入欄位的 Text；空白的欄位存為 Null。
     ''' </summary>
     Public Sub 繫結欄位(ByVal Bs As BindingSource, ByVal ParamArray Pairs As Object())
         For i As Integer = 0 To Pairs.Length - 1 Step 2
             Pairs(i).DataBindings.Clear()
-            Pairs(i).DataBindings.Add("Text", Bs, Pairs(i + 1), True, DataSourceUpdateMode.OnValidation, "")
+            Dim Item As Binding = Pairs(i).DataBindings.Add("Text", Bs, Pairs(i + 1), True, DataSourceUpdateMode.OnValidation, "")
+            AddHandler Item.Parse, AddressOf 空白為Null
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Mono 的 Binding 不把等於 NullValue 的空白轉成 Null，空白的數字欄位會驗證失敗 (無法離開、無法關閉畫面)。
+    ''' </summary>
+    Private Sub 空白為Null(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        If TypeOf e.Value Is String AndAlso e.Value = "" Then e.Value = DBNull.Value
     End Sub
 
     ''' <summary>
