@@ -469,8 +469,7 @@ Partial Public Class F005A_會計傳票
             Row.Delete()
         Next
         FDs.Tables("Main").Rows(0).Delete()
-        FDetilAd.Update(FDs, "Details")
-        FMainDa.Update(FDs, "Main")
+        If Not 更新資料(FDetilAd, FDs.Tables("Details"), FMainDa, FDs.Tables("Main")) Then Exit Sub
         重新整理()
         顯示傳票(清單移動(dgListGrid, 2, MyIDFieldName))
     End Sub
@@ -494,8 +493,7 @@ Partial Public Class F005A_會計傳票
                 If IsDBNull(D("ItemNo")) Then D("ItemNo") = Val(NoNull(FDs.Tables("Details").Compute("MAX(ItemNo)", ""))) + 1
             End If
         Next
-        FMainDa.Update(FDs, "Main")
-        FDetilAd.Update(FDs, "Details")
+        If Not 更新資料(FMainDa, FDs.Tables("Main"), FDetilAd, FDs.Tables("Details")) Then Exit Sub
         FStatus = "0" : beAddNew = False : beEdit = False
         重新整理()
         顯示傳票(Row("SubpoenaNo"))
@@ -533,7 +531,7 @@ Partial Public Class F005A_會計傳票
 
     '顯示/隱藏清單
     Private Sub bnList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnList.Click
-        Me.SplitContainer1.Panel1Collapsed = Not Me.SplitContainer1.Panel1Collapsed
+        切換清單(Me.SplitContainer1)
     End Sub
 
     Private Sub bnApplyfor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnApplyfor.Click
