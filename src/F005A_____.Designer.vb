@@ -315,6 +315,7 @@ Partial Class F005A_會計傳票
         Me.bnPosition.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.bnPosition.Name = "bnPosition"
         Me.bnPosition.Size = New System.Drawing.Size(110, 22)
+        Me.bnPosition.TextBox.MinimumSize = New System.Drawing.Size(110, 22)     'Mono 依文字計算寬度，不理 AutoSize = False
         Me.bnPosition.Text = "0"
         Me.bnPosition.ToolTipText = "目前的位置"
         '

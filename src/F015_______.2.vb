@@ -51,7 +51,7 @@ Partial Public Class F015_產品基本資料
     ''' </summary>
     Sub 顯示記錄(ByVal ID As String)
         FID = ID
-        載入記錄(FMainDa, FBindingSource, ID, Me.dgListGrid, Me.BindingNavigator1, FIDFieldName)
+        If Not 載入記錄(FMainDa, FBindingSource, ID, Me.dgListGrid, Me.BindingNavigator1, FIDFieldName) Then FID = ""     '找不到時沒有目前的記錄
         mblnPhotoExist = 顯示照片(Me.TextBox10.Text, Me.picDst2, Me.picSrc2, Me.imgView2)
         FStatus = "0"
         SetTextBox()
@@ -107,6 +107,10 @@ Partial Public Class F015_產品基本資料
 
     Private Sub bnPosition_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles bnPosition.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then 顯示記錄(Me.bnPosition.Text.Trim)
+    End Sub
+
+    Private Sub dgListGrid_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgListGrid.CellContentClick
+        If e.RowIndex >= 0 And FStatus = "0" Then 顯示記錄(NoNull(Me.dgListGrid.Rows(e.RowIndex).Cells(FIDFieldName).Value))
     End Sub
 
     Private Sub bnList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnList.Click

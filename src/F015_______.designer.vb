@@ -171,6 +171,7 @@ Partial Class F015_產品基本資料
         Me.bnPosition.AutoSize = False
         Me.bnPosition.Name = "bnPosition"
         Me.bnPosition.Size = New System.Drawing.Size(110, 25)
+        Me.bnPosition.TextBox.MinimumSize = New System.Drawing.Size(110, 25)     'Mono 依文字計算寬度，不理 AutoSize = False
         Me.bnPosition.Text = "0"
         '
         'bnSeparator3
@@ -496,7 +497,7 @@ Partial Class F015_產品基本資料
         '
         'F015_產品基本資料
         '
-        Me.ClientSize = New System.Drawing.Size(900, 560)
+        Me.ClientSize = New System.Drawing.Size(960, 560)
         Me.Controls.Add(Me.SplitContainer1)
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.BindingNavigator1)

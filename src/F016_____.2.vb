@@ -73,7 +73,7 @@ Partial Class F016_進貨管理
         beEdit = False
         SetTextBox()
         dtDetails.Clear()
-        載入記錄(MainDateAdapter, MainBS, ID, Me.dgListGrid, Me.BindingNavigator1, MyIDFieldName)
+        If Not 載入記錄(MainDateAdapter, MainBS, ID, Me.dgListGrid, Me.BindingNavigator1, MyIDFieldName) Then MyId = ""     '找不到時沒有目前的記錄
         DetilAdapter.SelectCommand.Parameters("@p0").Value = ID
         DetilAdapter.Fill(dtDetails)
         Me.labSumTtotal.Text = 明細合計()

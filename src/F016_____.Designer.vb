@@ -187,6 +187,7 @@ Partial Class F016_進貨管理
         Me.bnPosition.AutoSize = False
         Me.bnPosition.Name = "bnPosition"
         Me.bnPosition.Size = New System.Drawing.Size(110, 25)
+        Me.bnPosition.TextBox.MinimumSize = New System.Drawing.Size(110, 25)     'Mono 依文字計算寬度，不理 AutoSize = False
         Me.bnPosition.Text = "0"
         '
         'bnSeparator3

@@ -378,13 +378,13 @@ Partial Public Class F034_刀模管理
     ''' 瀏覽時輸入欄位唯讀；刀模號由程式編號 (IdType 0) 時一律唯讀，否則只在新增時可輸入。
     ''' </summary>
     Sub SetTextBox()
-        設定輸入(Me.FStatus = "0", Me.TextBox2, Me.TextBox3, Me.TextBox4, Me.TextBox5, Me.TextBox6, Me.TextBox7, Me.TextBox8)
+        設定輸入(Me.FStatus = "0", Me.TextBox2, Me.TextBox3, Me.TextBox4, Me.TextBox5, Me.TextBox6, Me.TextBox7, Me.TextBox8, Me.TextBox9, Me.TextBox10)
         Me.txtID.ReadOnly = (Me.FStatus <> "1") Or (IdType = 0)
     End Sub
 
     Sub CustomizeListGridView()
         設定清單欄位(Me.dgListGrid, "TmNo", "刀模號", "TmStyle", "樣式", "ProductNo", "產品代號", "ProductName", "產品名稱",
-                     "FactoryName", "廠商", "StoragePlace", "存放處", "Remark", "備註")
+                     "FactoryName", "廠商", "StoragePlace", "存放處", "Remark", "備註", "TmSize", "尺寸", "TmMaterial", "材質")
     End Sub
 
     ''' <summary>
@@ -395,7 +395,7 @@ Partial Public Class F034_刀模管理
         MyBS = 建立記錄來源(FMainDa, MyTableName)
         FDs = MyBS.DataSource
         繫結欄位(MyBS, Me.txtID, "TmNo", Me.TextBox2, "TmStyle", Me.TextBox3, "ProductNo", Me.TextBox4, "ProductName",
-                 Me.TextBox5, "FactoryName", Me.TextBox6, "StoragePlace", Me.TextBox7, "Remark", Me.TextBox8, "PhotoPath",
+                 Me.TextBox5, "FactoryName", Me.TextBox6, "StoragePlace", Me.TextBox7, "Remark", Me.TextBox8, "PhotoPath", Me.TextBox9, "TmSize", Me.TextBox10, "TmMaterial",
                  Me.TxtCreateUser, "CreateUser", Me.txtCreateDate, "CreateDate", Me.txtModifyUser, "ModifyUser", Me.txtModifyDate, "ModifyDate")
     End Sub
 
@@ -416,7 +416,7 @@ Partial Public Class F034_刀模管理
     ''' </summary>
     Sub 顯示記錄(ByVal ID As String)
         MyID = ID
-        載入記錄(FMainDa, MyBS, ID, Me.dgListGrid, Me.BindingNavigator1, MyIDFieldName)
+        If Not 載入記錄(FMainDa, MyBS, ID, Me.dgListGrid, Me.BindingNavigator1, MyIDFieldName) Then MyID = ""     '找不到時沒有目前的記錄
         mblnPhotoExist = 顯示照片(Me.TextBox8.Text, Me.picDst2, Me.picSrc2, Me.imgView2)
         設定狀態("0")
     End Sub
@@ -441,7 +441,7 @@ Partial Public Class F034_刀模管理
         重新整理()
     End Sub
 
-    Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtID.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7.KeyPress, TextBox8.KeyPress
+    Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtID.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress, TextBox10.KeyPress
         下一欄(sender, e)
     End Sub
 

@@ -71,6 +71,10 @@ Partial Class F034_刀模管理
         Me.TextBox7 = New System.Windows.Forms.TextBox
         Me.Label10 = New System.Windows.Forms.Label
         Me.TextBox8 = New System.Windows.Forms.TextBox
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.TextBox9 = New System.Windows.Forms.TextBox
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.TextBox10 = New System.Windows.Forms.TextBox
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
         Me.imgView2 = New System.Windows.Forms.PictureBox
         Me.picDst2 = New System.Windows.Forms.PictureBox
@@ -184,6 +188,7 @@ Partial Class F034_刀模管理
         Me.bnPosition.AutoSize = False
         Me.bnPosition.Name = "bnPosition"
         Me.bnPosition.Size = New System.Drawing.Size(110, 25)
+        Me.bnPosition.TextBox.MinimumSize = New System.Drawing.Size(110, 25)     'Mono 依文字計算寬度，不理 AutoSize = False
         Me.bnPosition.Text = "0"
         '
         'bnSeparator3
@@ -429,6 +434,10 @@ Partial Class F034_刀模管理
         Me.Panel1.Controls.Add(Me.TextBox7)
         Me.Panel1.Controls.Add(Me.Label10)
         Me.Panel1.Controls.Add(Me.TextBox8)
+        Me.Panel1.Controls.Add(Me.Label11)
+        Me.Panel1.Controls.Add(Me.TextBox9)
+        Me.Panel1.Controls.Add(Me.Label12)
+        Me.Panel1.Controls.Add(Me.TextBox10)
         Me.Panel1.Controls.Add(Me.GroupBox2)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel1.Name = "Panel1"
@@ -546,6 +555,34 @@ Partial Class F034_刀模管理
         Me.TextBox8.Size = New System.Drawing.Size(430, 22)
         Me.TextBox8.TabIndex = 7
         '
+        'Label11
+        '
+        Me.Label11.AutoSize = True
+        Me.Label11.Location = New System.Drawing.Point(15, 283)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Text = "尺寸:"
+        '
+        'TextBox9
+        '
+        Me.TextBox9.Location = New System.Drawing.Point(90, 280)
+        Me.TextBox9.Name = "TextBox9"
+        Me.TextBox9.Size = New System.Drawing.Size(200, 22)
+        Me.TextBox9.TabIndex = 8
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.Location = New System.Drawing.Point(15, 313)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Text = "材質:"
+        '
+        'TextBox10
+        '
+        Me.TextBox10.Location = New System.Drawing.Point(90, 310)
+        Me.TextBox10.Name = "TextBox10"
+        Me.TextBox10.Size = New System.Drawing.Size(200, 22)
+        Me.TextBox10.TabIndex = 9
+        '
         'GroupBox2
         '
         Me.GroupBox2.Controls.Add(Me.imgView2)
@@ -580,7 +617,7 @@ Partial Class F034_刀模管理
         '
         'F034_刀模管理
         '
-        Me.ClientSize = New System.Drawing.Size(900, 560)
+        Me.ClientSize = New System.Drawing.Size(960, 560)
         Me.Controls.Add(Me.SplitContainer1)
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.BindingNavigator1)

@@ -172,7 +172,6 @@ Module M004_記錄畫面
             Next
         End If
         Nav.Items("bnPosition").Text = ID
-        Nav.PerformLayout()     'Mono 依文字重算 bnPosition 的寬度
         For Each Row As DataGridViewRow In Grid.Rows
             If NoNull(Row.Cells(IDField).Value) = ID Then Grid.CurrentCell = Row.Cells(IDField)
         Next
@@ -192,14 +191,18 @@ Module M004_記錄畫面
     End Function
 
     ''' <summary>
-    ''' 照片檔存在時載入 picSrc2 (大小等於照片大小，PhotoAdjustment 以它計算比例)，再經 PhotoAdjustment 顯示；
+    ''' 照片檔存在且是圖檔時載入 picSrc2 (大小等於照片大小，PhotoAdjustment 以它計算比例)，再經 PhotoAdjustment 顯示；
     ''' 傳回照片是否存在。
     ''' </summary>
     Public Function 顯示照片(ByVal 路徑 As String, ByVal picDst2 As PictureBox, ByVal picSrc2 As PictureBox, ByVal imgView2 As PictureBox) As Boolean
         Dim PhotoExist As Boolean = 路徑 <> "" AndAlso IO.File.Exists(路徑)
         If PhotoExist Then
-            picSrc2.Load(路徑)
-            picSrc2.Size = picSrc2.Image.Size
+            Try
+                picSrc2.Load(路徑)
+                picSrc2.Size = picSrc2.Image.Size
+            Catch ex As Exception When TypeOf ex Is ArgumentException Or TypeOf ex Is OutOfMemoryException  '不是圖檔 (GDI+ 報 OutOfMemory) 時與沒有照片相同
+                PhotoExist = False
+            End Try
         End If
         PhotoAdjustment(picDst2, picSrc2, imgView2, PhotoExist)
         Return PhotoExist

@@ -7,6 +7,11 @@ Public Class RecordScreenTests
         Nav.Items(Button).PerformClick()
     End Sub
 
+    Private Shared Sub Find(ByVal Nav As BindingNavigator, ByVal No As String)
+        Nav.Items("bnPosition").Text = No
+        GetType(ToolStripTextBox).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Nav.Items("bnPosition"), {New KeyPressEventArgs(ChrW(Keys.Enter))})
+    End Sub
+
     Private Shared Function Listed(ByVal Grid As DataGridView, ByVal Column As String) As String()
         Return Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) NoNull(r.Cells(Column).Value)).ToArray()
     End Function
@@ -67,7 +72,8 @@ Public Class RecordScreenTests
 
     ''' <summary>
     ''' The list is sorted by the chosen field and filtered by a field's text; a number typed
-    ''' into the toolbar shows that mold; a mold is deleted once confirmed.
+    ''' into the toolbar shows that mold; a mold is deleted once confirmed; after a number that
+    ''' isn't there nothing can be edited or deleted.
     ''' </summary>
     <Fact>
     Public Sub Mold_ListSortedFilteredFoundAndDeleted()
@@ -83,19 +89,21 @@ Public Class RecordScreenTests
             Frm.Button1.PerformClick()
             Assert.Equal({"TM0002", "TM0003"}, Listed(Frm.dgListGrid, "TmNo"))
 
-            Frm.BindingNavigator1.Items("bnPosition").Text = "TM0001"
-            GetType(ToolStripTextBox).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm.BindingNavigator1.Items("bnPosition"), {New KeyPressEventArgs(ChrW(Keys.Enter))})
+            Find(Frm.BindingNavigator1, "TM0001")
             Assert.Equal("紙盒C", Frm.TextBox4.Text)
             CloseDialog(Sub() Click(Frm.BindingNavigator1, "bnDelete"), DialogResult.No)
             Assert.Equal(3, SqlScalarFun("SELECT COUNT(*) FROM D012_TmManager"))
             CloseDialog(Sub() Click(Frm.BindingNavigator1, "bnDelete"), DialogResult.Yes)
             Assert.Equal(0, SqlScalarFun("SELECT COUNT(*) FROM D012_TmManager WHERE TmNo='TM0001'"))
+
+            Find(Frm.BindingNavigator1, "TM9999")
+            Assert.False(Frm.BindingNavigator1.Items("bnEdit").Enabled Or Frm.BindingNavigator1.Items("bnDelete").Enabled)
         End Using
     End Sub
 
     ''' <summary>
-    ''' A product is added under the number typed; a number that exists is refused by the database,
-    ''' the screen says so and stays in adding.
+    ''' A product is added under the number typed; a number that exists, or none, is refused by the
+    ''' database, the screen says so and stays in adding.
     ''' </summary>
     <Fact>
     Public Sub Product_AddedUnderItsNumberAndADuplicateRefused()
@@ -113,6 +121,8 @@ Public Class RecordScreenTests
             Frm.txtID.Text = "P001"
             Assert.StartsWith("存檔失敗", CStr(CloseDialog(Sub() Click(Frm.BindingNavigator1, "bnSave"))))
             Assert.True(Frm.BindingNavigator1.Items("bnSave").Enabled)
+            Frm.txtID.Text = ""
+            Assert.StartsWith("存檔失敗", CStr(CloseDialog(Sub() Click(Frm.BindingNavigator1, "bnSave"))))
             Assert.Equal(1, SqlScalarFun("SELECT COUNT(*) FROM D011_Product"))
         End Using
     End Sub
