@@ -181,10 +181,10 @@ Public Class F007_分類帳報表
                     Application.DoEvents()
                     Borrow1Amount = 0
                     Borrow2Amount = 0
-                    ' Opening balance for this account. The side passed is 借 when LendingType is
-                    ' True, else 貸. The span is D3 to D4, and LastYear - 1 relies on implicit
+                    ' Opening balance for this account: its own side less the other. The own side is 借 when
+                    ' LendingType is True, else 貸. The span is D3 to D4, and LastYear - 1 relies on implicit
                     ' string-to-number conversion: "2023" gives 2022, and 0 gives -1.
-                    SumAmount = 取得科目合計(IIf(A3("LendingType") = True, "借", "貸"), NoNull(A3("AccountCode")), D3, D4, LastYear - 1, TypeNo, int_OutSideBook)
+                    SumAmount = 取得科目合計(IIf(A3("LendingType") = True, "借", "貸"), NoNull(A3("AccountCode")), D3, D4, LastYear - 1, TypeNo, int_OutSideBook) - 取得科目合計(IIf(A3("LendingType") = True, "貸", "借"), NoNull(A3("AccountCode")), D3, D4, LastYear - 1, TypeNo, int_OutSideBook)
 
                     ' The parameter is the account code followed by %, so the LIKE also matches
                     ' every sub-account that starts with it. One account can therefore yield
@@ -364,7 +364,7 @@ Public Class F007_分類帳報表
                     Application.DoEvents()
                     Borrow1Amount = 0
                     Borrow2Amount = 0
-                    SumAmount = 取得科目合計(IIf(A3("LendingType") = True, "借", "貸"), NoNull(A3("AccountCode")), D3, D4, LastYear - 1, TypeNo, int_OutSideBook)
+                    SumAmount = 取得科目合計(IIf(A3("LendingType") = True, "借", "貸"), NoNull(A3("AccountCode")), D3, D4, LastYear - 1, TypeNo, int_OutSideBook) - 取得科目合計(IIf(A3("LendingType") = True, "貸", "借"), NoNull(A3("AccountCode")), D3, D4, LastYear - 1, TypeNo, int_OutSideBook)
 
                     MyQueryString = " And (D004_Subpoena_Details.SubjectCode like  @SubjectCode ) "
                     m1 = "Select D004_Subpoena_Details.Explain AS SubpoenaNo,D004_Subpoena_Details.Explain AS Explain1," _

@@ -37,12 +37,14 @@ Public Class ReportTests
     End Sub
 
     ''' <summary>
-    ''' The ledger opens with the balance before the period, runs the balance by the account's
-    ''' side line by line, and closes each account with its 合計; no matching account says 查無資料.
+    ''' The ledger opens with the balance before the period (its side less the other), runs the
+    ''' balance by the account's side line by line, and closes each account with its 合計; no
+    ''' matching account says 查無資料.
     ''' </summary>
     <Fact>
     Public Sub Ledger_RunsTheBalanceFromTheOpening()
         AddVoucher("20261105001", 20261105, 0, "1101", "借", 1000, "3101", "貸", 1000)
+        AddVoucher("20261106001", 20261106, 0, "6101", "借", 300, "1101", "貸", 300)
         AddVoucher("20261203001", 20261203, 0, "1101", "借", 200, "4101", "貸", 200)
         AddVoucher("20261204001", 20261204, 0, "6101", "借", 50, "1101", "貸", 50)
         Using Frm As New F007_分類帳報表
@@ -51,7 +53,7 @@ Public Class ReportTests
             Assert.Equal(Nothing, TryCast(Shown, String))
             Dim Report As ReportDocument = Shown
             Dim Rows = Report.DataSource.Rows.Cast(Of DataRow).Select(Function(r) NoNull(r("Explain1")) & ":" & NoNull(r("T餘額"))).ToArray()
-            Assert.Equal({"期初:1000", ":1200", ":1150", "合計:150"}, Rows)
+            Assert.Equal({"期初:700", ":900", ":850", "合計:150"}, Rows)
 
             Assert.Equal("查無資料。", CloseDialog(Sub() Frm.列印分類帳(#12/1/2026#, #12/31/2026#, "9999", "")))
         End Using
