@@ -51,12 +51,14 @@ Partial Class A001_DialogFrmBase
         '
         'DateTimePicker1
         '
+        Me.DateTimePicker1.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.DateTimePicker1.Location = New System.Drawing.Point(105, 47)
         Me.DateTimePicker1.Size = New System.Drawing.Size(140, 22)
         Me.DateTimePicker1.Name = "DateTimePicker1"
         '
         'DateTimePicker2
         '
+        Me.DateTimePicker2.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.DateTimePicker2.Location = New System.Drawing.Point(255, 47)
         Me.DateTimePicker2.Size = New System.Drawing.Size(140, 22)
         Me.DateTimePicker2.Name = "DateTimePicker2"
