@@ -1,7 +1,7 @@
 Module CustomerFactory
     '取得客戶結帳日
     '功能:以Table31代碼及要取第幾筆之值來取得相對應的資料
-    Public Function GetCustomMon(ByVal Custom_Tx As String, ByVal ErrMessage As String) As String
+    Public Function GetCustomMon(ByVal Custom_Tx As String, ByRef ErrMessage As String) As String
 
         Dim Conn As Object = Nothing
         Dim RsTemp As Object

@@ -12,14 +12,16 @@ Public Class CustomerFactoryTests
 
     ''' <summary>
     ''' The bill month is this month up to the customer's bill day and the next one after it, and
-    ''' this month when the customer has none.
+    ''' this month when the customer has none, which the message says.
     ''' </summary>
     <Fact>
     Public Sub GetCustomMon_FollowsTheBillDay()
         Dim ThisMonth As String = Format(Now, "yyyyMM")
         Assert.Equal(ThisMonth, GetCustomMon("C001", ""))
         Assert.Equal(If(Now.Day <= 1, ThisMonth, Format(DateAdd("m", 1, Now), "yyyyMM")), GetCustomMon("C002", ""))
-        Assert.Equal(ThisMonth, GetCustomMon("C003", ""))
+        Dim Message As String = ""
+        Assert.Equal(ThisMonth, GetCustomMon("C003", Message))
+        Assert.StartsWith("不清楚客戶 C003 的結帳日", Message)
         Assert.Equal(ThisMonth, GetCustomMon("C999", ""))
     End Sub
 
