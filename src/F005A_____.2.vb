@@ -281,7 +281,9 @@ Partial Public Class F005A_會計傳票
                 QQ = Val(Strings.Left(sender.TEXT, 1))
                 If QQ >= 1 And QQ <= 9 Then
                     If TabControl2.SelectedIndex <> QQ - 1 Then
+                        TabControl2.Enabled = False     'Mono 的 TabControl 換頁時取得焦點，停用時輸入的科目代號才不會離開明細
                         TabControl2.SelectedIndex = QQ - 1
+                        TabControl2.Enabled = True
                     End If
                 End If
             Case "Borrow"
@@ -329,7 +331,10 @@ Partial Public Class F005A_會計傳票
     End Sub
     '從檢調表雙擊叫出
     Private Sub dgDeliveryList1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgDeliveryList1.DoubleClick, dgDeliveryList2.DoubleClick, dgDeliveryList3.DoubleClick, dgDeliveryList4.DoubleClick, dgDeliveryList5.DoubleClick, dgDeliveryList6.DoubleClick, dgDeliveryList7.DoubleClick, dgDeliveryList8.DoubleClick, dgDeliveryList9.DoubleClick
+        移除空白明細(Ds.Tables("Details"))     '填入明細 將科目加在表尾，空白明細再補在其後
         填入明細(sender)
+        補空白明細(Ds.Tables("Details"))
+        重算借貸()
     End Sub
     '會計科目明細分頁 查詢
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -385,8 +390,9 @@ Partial Public Class F005A_會計傳票
         ComboBox4.DataBindings.Add("SelectedIndex", FBindingSource, "InsAndOutAcc", True, DataSourceUpdateMode.OnPropertyChanged)
         CheckBox1.DataBindings.Clear()
         CheckBox1.DataBindings.Add("Checked", FBindingSource, "ApproveFlag", True, DataSourceUpdateMode.Never)
-        ' Mono 的 DataGridView 在空白清單上若有新增列，之後加入的明細會漏列：有明細後 (重算借貸) 才開新增列
-        DGDetails.AllowUserToAddRows = FDs.Tables("Details").Rows.Count > 0
+        ' 明細不開新增列，表尾保留一行空白明細供輸入 (見 補空白明細)，借貸平衡檢查 不計這最後一列
+        DGDetails.AllowUserToAddRows = False
+        補空白明細(FDs.Tables("Details"))
         DGDetails.DataSource = FDs.Tables("Details")
         bnPosition.Text = MyID
         重算借貸()
@@ -394,15 +400,14 @@ Partial Public Class F005A_會計傳票
     End Sub
 
     ''' <summary>
-    ''' 借貸平衡檢查 讀明細表格的列 (最後一列為新增列)；尚無明細時不可存檔。
+    ''' 借貸平衡檢查 讀明細表格的列 (最後一列為空白明細)；尚無明細時不可存檔。
     ''' </summary>
     Sub 重算借貸()
-        If Me.DGDetails.Rows.Count = 0 Then
+        If Me.DGDetails.Rows.Count <= 1 Then
             Me.Label2.Text = "" : Me.LabSumTotal.Text = "" : Me.LabReturnSum.Text = ""
             Me.bnSave.Enabled = False
             Exit Sub
         End If
-        Me.DGDetails.AllowUserToAddRows = True
         AfterOpenMdb()
     End Sub
 
@@ -429,9 +434,11 @@ Partial Public Class F005A_會計傳票
         AddHandler e.Control.KeyPress, AddressOf ComBo_KeyPress
     End Sub
 
-    '明細異動後重算借貸
+    '明細異動後補空白明細、重算借貸
     Private Sub DGDetails_CellValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGDetails.CellValueChanged, DGDetails.UserDeletedRow
-        If FStatus <> "0" Then 重算借貸()
+        If FStatus = "0" Then Exit Sub
+        補空白明細(FDs.Tables("Details"))
+        重算借貸()
     End Sub
 
     Private Sub bnAddNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnAddNew.Click
@@ -465,6 +472,7 @@ Partial Public Class F005A_會計傳票
     Private Sub bnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnDelete.Click
         If BeforeDelete() = False Then Exit Sub
         If MsgBox("確定要刪除傳票 " & MyID & " 及其明細嗎?", vbYesNo) = vbNo Then Exit Sub
+        移除空白明細(FDs.Tables("Details"))
         For Each Row As DataRow In FDs.Tables("Details").Rows
             Row.Delete()
         Next
@@ -476,8 +484,7 @@ Partial Public Class F005A_會計傳票
 
     Private Sub bnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnSave.Click
         寫回欄位(FBindingSource)
-        DGDetails.EndEdit()
-        Me.BindingContext(FDs.Tables("Details")).EndCurrentEdit()
+        結束明細編輯(DGDetails)
         FBindingSource.EndEdit()
         ' 借貸不平衡時 借貸平衡檢查 已停用存檔
         重算借貸()
@@ -485,6 +492,7 @@ Partial Public Class F005A_會計傳票
             MsgBox("不可存檔: " & Me.Label2.Text)
             Exit Sub
         End If
+        移除空白明細(FDs.Tables("Details"))
         Dim Row As DataRow = FDs.Tables("Main").Rows(0)
         記錄異動(Row, FStatus = "1")
         For Each D As DataRow In FDs.Tables("Details").Rows
@@ -493,7 +501,7 @@ Partial Public Class F005A_會計傳票
                 If IsDBNull(D("ItemNo")) Then D("ItemNo") = Val(NoNull(FDs.Tables("Details").Compute("MAX(ItemNo)", ""))) + 1
             End If
         Next
-        If Not 更新資料(FMainDa, FDs.Tables("Main"), FDetilAd, FDs.Tables("Details")) Then Exit Sub
+        If Not 更新資料(FMainDa, FDs.Tables("Main"), FDetilAd, FDs.Tables("Details")) Then 補空白明細(FDs.Tables("Details")) : Exit Sub
         FStatus = "0" : beAddNew = False : beEdit = False
         重新整理()
         顯示傳票(Row("SubpoenaNo"))

@@ -12,14 +12,14 @@ Partial Class F016_進貨管理
     End Sub
 
     ''' <summary>
-    ''' 瀏覽時表頭欄位與明細唯讀；新增或修改時可輸入，明細可加減行。進貨單號由程式編號，一律唯讀。
+    ''' 瀏覽時表頭欄位與明細唯讀；新增或修改時可輸入，明細可減行，表尾有一行空白明細供輸入。進貨單號由程式編號，一律唯讀。
     ''' </summary>
     Sub SetTextBox()
         Dim Browse As Boolean = Not (beAddnew Or beEdit)
         設定輸入(Browse, Me.txtPurchaseControlDate, Me.txtPurchaseType, Me.TxtFactoryName, Me.txtPayingUpMonth, Me.txtTaxRate, Me.txtExplain,
                  Me.txtInvoiceCondition, Me.txtInvoiceNo, Me.txtTaxCategory, Me.txtInvoiceAmount, Me.txtTaxAmount, Me.txtInvoiceGrandTotal)
         Me.DGDetails.ReadOnly = Browse
-        Me.DGDetails.AllowUserToAddRows = Not Browse
+        If Not Browse Then 補空白明細(dtDetails)
         Me.DGDetails.AllowUserToDeleteRows = Not Browse
     End Sub
 
@@ -34,6 +34,7 @@ Partial Class F016_進貨管理
         設定清單格(Me.dgListGrid)
         設定清單欄位(Me.dgListGrid, "PurchaseNo", "進貨單號", "PurchaseControlDate", "進貨日期", "FactoryName", "廠商", "Explain", "說明")
         設定清單欄位(Me.DGDetails, "ItemNo", "項次", "ProductNo", "產品代號", "ProductName", "產品名稱", "Quantity", "數量", "UnitPrice", "單價", "Amount", "金額")
+        Me.DGDetails.AllowUserToAddRows = False
         Me.ComboBox1.Items.AddRange(New Object() {"進貨單號", "進貨日期", "廠商"})
         Me.ComboBox1.Text = "進貨單號"
         Me.DateTimePicker1.Value = DateSerial(Today.Year, Today.Month, 1)
@@ -97,6 +98,10 @@ Partial Class F016_進貨管理
         Me.labSumTtotal.Text = 明細合計()
     End Sub
 
+    Private Sub DGDetails_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGDetails.CellValueChanged
+        If beAddnew Or beEdit Then 補空白明細(dtDetails)
+    End Sub
+
     Private Sub dgListGrid_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgListGrid.CellContentClick
         If e.RowIndex >= 0 And Not (beAddnew Or beEdit) Then 顯示記錄(NoNull(Me.dgListGrid.Rows(e.RowIndex).Cells(MyIDFieldName).Value))
     End Sub
@@ -121,10 +126,16 @@ Partial Class F016_進貨管理
     End Sub
 
     ''' <summary>
-    ''' 先寫入表頭 (新進貨單依日期編號)，再給新明細行單號與項次 (接在最大項次之後)，然後表頭與明細一起寫回。
+    ''' 進貨日期須為 yyyyMMdd 的日期 (單號依此編號)。先寫入表頭 (新進貨單依日期編號)，再給新明細行單號與項次
+    ''' (接在最大項次之後，空白明細不存)，然後表頭與明細一起寫回。
     ''' </summary>
     Private Sub bnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnSave.Click
-        Me.DGDetails.EndEdit()
+        結束明細編輯(Me.DGDetails)
+        If Not Date.TryParseExact(Me.txtPurchaseControlDate.Text.Trim, "yyyyMMdd", Nothing, Globalization.DateTimeStyles.None, Nothing) Then
+            MsgBox("進貨日期須為 yyyyMMdd 的日期，例如 " & Format(Today, "yyyyMMdd") & "。", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        移除空白明細(dtDetails)
         If beAddnew Then Me.txtID.Text = 取得依日期單據編號(MyTableName, MyIDFieldName, Val(Me.txtPurchaseControlDate.Text))
         寫入記錄(MainBS, beAddnew)
         Dim ItemNo As Integer = Val(NoNull(dtDetails.Compute("MAX(ItemNo)", "")))
@@ -133,7 +144,7 @@ Partial Class F016_進貨管理
             ItemNo += 1
             Row(DetialIDFieldName) = ItemNo
         Next
-        If Not 更新資料(MainDateAdapter, Ds.Tables(MyTableName), DetilAdapter, dtDetails) Then Exit Sub
+        If Not 更新資料(MainDateAdapter, Ds.Tables(MyTableName), DetilAdapter, dtDetails) Then 補空白明細(dtDetails) : Exit Sub
         重新整理()
         顯示記錄(Me.txtID.Text)
     End Sub

@@ -238,6 +238,36 @@ Module M004_記錄畫面
     End Sub
 
     ''' <summary>
+    ''' 明細表格不開 DataGridView 的新增列 (Mono 由新增列開始輸入時 AddNew 兩次，多出空白列，之後把最後一筆明細當成新增列)，
+    ''' 而在明細表尾保留一行空白明細供輸入：表尾不是空白明細時加一行。
+    ''' </summary>
+    Public Sub 補空白明細(ByVal Table As DataTable)
+        Dim Rows As DataRow() = Table.Select("", "", DataViewRowState.CurrentRows)
+        If Rows.Length = 0 OrElse Not 是空白明細(Rows(Rows.Length - 1)) Then Table.Rows.Add()
+    End Sub
+
+    ''' <summary>
+    ''' 存檔前移除沒有輸入的新明細。
+    ''' </summary>
+    Public Sub 移除空白明細(ByVal Table As DataTable)
+        For Each Row As DataRow In Table.Select("", "", DataViewRowState.Added)
+            If 是空白明細(Row) Then Row.Delete()
+        Next
+    End Sub
+
+    Private Function 是空白明細(ByVal Row As DataRow) As Boolean
+        Return Row.ItemArray.All(Function(Value) IsDBNull(Value))
+    End Function
+
+    ''' <summary>
+    ''' 結束明細表格的編輯：儲存格與整列 (還沒離開的列也寫入資料表)。
+    ''' </summary>
+    Public Sub 結束明細編輯(ByVal Grid As DataGridView)
+        Grid.EndEdit()
+        Grid.BindingContext(Grid.DataSource).EndCurrentEdit()
+    End Sub
+
+    ''' <summary>
     ''' 在 Bs 加入一筆記錄，依 (欄位名稱, 值) 成對填入起始值。
     ''' </summary>
     Public Sub 新增記錄(ByVal Bs As BindingSource, ByVal ParamArray Pairs As Object())

@@ -157,4 +157,30 @@ Public Class RecordScreenTests
             Assert.Equal(0, SqlScalarFun("SELECT COUNT(*) FROM D010_PurchaseManagement_Details"))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' A line changed in the grid and saved without leaving its row is stored; a purchase without
+    ''' a yyyyMMdd date is refused with a message and nothing is stored.
+    ''' </summary>
+    <Fact>
+    Public Sub Purchase_EditedLineSavedAndOneWithoutADateRefused()
+        Dim No As String = Format(Now, "yyyyMMdd") & "001"
+        SqlCommandFun("INSERT INTO D010_PurchaseManagement_Main (PurchaseNo, PurchaseControlDate) VALUES (@p0, @p1)", No, CInt(Format(Now, "yyyyMMdd")))
+        SqlCommandFun("INSERT INTO D010_PurchaseManagement_Details (PurchaseNo, ItemNo, ProductNo, Quantity) VALUES (@p0, 1, 'P001', 10)", No)
+        Using Frm As New F016_進貨管理
+            Frm.Show()
+            Click(Frm.BindingNavigator1, "bnEdit")
+            Frm.DGDetails.CurrentCell = Frm.DGDetails.Rows(0).Cells("Quantity")
+            Frm.DGDetails.BeginEdit(True)
+            Frm.DGDetails.EditingControl.Text = "12"
+            Click(Frm.BindingNavigator1, "bnSave")
+            Assert.Equal(12.0, SqlScalarFun("SELECT Quantity FROM D010_PurchaseManagement_Details"))
+            Assert.Equal(1, SqlScalarFun("SELECT COUNT(*) FROM D010_PurchaseManagement_Details"))
+
+            Click(Frm.BindingNavigator1, "bnAddNew")
+            Frm.txtPurchaseControlDate.Text = ""
+            Assert.StartsWith("進貨日期須為", CStr(CloseDialog(Sub() Click(Frm.BindingNavigator1, "bnSave"))))
+            Assert.Equal(1, SqlScalarFun("SELECT COUNT(*) FROM D010_PurchaseManagement_Main"))
+        End Using
+    End Sub
 End Class
