@@ -334,7 +334,6 @@ Partial Public Class F005A_會計傳票
         移除空白明細(Ds.Tables("Details"))     '填入明細 將科目加在表尾，空白明細再補在其後
         填入明細(sender)
         補空白明細(Ds.Tables("Details"))
-        重算借貸()
     End Sub
     '會計科目明細分頁 查詢
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
