@@ -365,6 +365,7 @@ Partial Public Class F005A_會計傳票
             .Add("傳票編號") : .Add("傳票日期") : .Add("備註")
         End With
         Me.ComboBox1.Text = "傳票編號"
+        設定明細表格(DGDetails)
         StartFlage = False
         重新整理()
         顯示傳票(清單移動(dgListGrid, 2, MyIDFieldName))
@@ -389,8 +390,7 @@ Partial Public Class F005A_會計傳票
         ComboBox4.DataBindings.Add("SelectedIndex", FBindingSource, "InsAndOutAcc", True, DataSourceUpdateMode.OnPropertyChanged)
         CheckBox1.DataBindings.Clear()
         CheckBox1.DataBindings.Add("Checked", FBindingSource, "ApproveFlag", True, DataSourceUpdateMode.Never)
-        ' 明細不開新增列，表尾保留一行空白明細供輸入 (見 補空白明細)，借貸平衡檢查 不計這最後一列
-        DGDetails.AllowUserToAddRows = False
+        ' 表尾保留一行空白明細供輸入 (見 設定明細表格)，借貸平衡檢查 不計這最後一列
         補空白明細(FDs.Tables("Details"))
         DGDetails.DataSource = FDs.Tables("Details")
         bnPosition.Text = MyID

@@ -34,7 +34,7 @@ Partial Class F016_進貨管理
         設定清單格(Me.dgListGrid)
         設定清單欄位(Me.dgListGrid, "PurchaseNo", "進貨單號", "PurchaseControlDate", "進貨日期", "FactoryName", "廠商", "Explain", "說明")
         設定清單欄位(Me.DGDetails, "ItemNo", "項次", "ProductNo", "產品代號", "ProductName", "產品名稱", "Quantity", "數量", "UnitPrice", "單價", "Amount", "金額")
-        Me.DGDetails.AllowUserToAddRows = False
+        設定明細表格(Me.DGDetails)
         Me.ComboBox1.Items.AddRange(New Object() {"進貨單號", "進貨日期", "廠商"})
         Me.ComboBox1.Text = "進貨單號"
         Me.DateTimePicker1.Value = DateSerial(Today.Year, Today.Month, 1)

@@ -239,11 +239,30 @@ Module M004_記錄畫面
 
     ''' <summary>
     ''' 明細表格不開 DataGridView 的新增列 (Mono 由新增列開始輸入時 AddNew 兩次，多出空白列，之後把最後一筆明細當成新增列)，
-    ''' 而在明細表尾保留一行空白明細供輸入：表尾不是空白明細時加一行。
+    ''' 表尾改留空白明細 (見 補空白明細)；清空的儲存格存為空值。
+    ''' </summary>
+    Public Sub 設定明細表格(ByVal Grid As DataGridView)
+        Grid.AllowUserToAddRows = False
+        AddHandler Grid.DataError, AddressOf 清空的儲存格存為空值
+    End Sub
+
+    ''' <summary>
+    ''' Mono 的表格把清空的數字儲存格當成轉換錯誤，編輯停在那一格：改存空值 (Null) 並結束編輯。
+    ''' </summary>
+    Private Sub 清空的儲存格存為空值(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs)
+        Dim Grid As DataGridView = sender
+        If Not Grid.IsCurrentCellInEditMode OrElse NoNull(Grid.CurrentCell.EditedFormattedValue) <> "" Then Exit Sub
+        Grid.CurrentCell.Value = DBNull.Value
+        Grid.CancelEdit()
+        Grid.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' 在明細表尾保留一行空白明細供輸入：表格所列 (DefaultView) 的最後一行不是空白明細時加一行。
     ''' </summary>
     Public Sub 補空白明細(ByVal Table As DataTable)
-        Dim Rows As DataRow() = Table.Select("", "", DataViewRowState.CurrentRows)
-        If Rows.Length = 0 OrElse Not 是空白明細(Rows(Rows.Length - 1)) Then Table.Rows.Add()
+        Dim View As DataView = Table.DefaultView
+        If View.Count = 0 OrElse Not 是空白明細(View(View.Count - 1).Row) Then Table.Rows.Add()
     End Sub
 
     ''' <summary>
@@ -255,8 +274,11 @@ Module M004_記錄畫面
         Next
     End Sub
 
+    ''' <summary>
+    ''' 沒有輸入或輸入後清空 (空字串) 的明細。
+    ''' </summary>
     Private Function 是空白明細(ByVal Row As DataRow) As Boolean
-        Return Row.ItemArray.All(Function(Value) IsDBNull(Value))
+        Return Row.ItemArray.All(Function(Value) NoNull(Value) = "")
     End Function
 
     ''' <summary>

@@ -159,11 +159,12 @@ Public Class RecordScreenTests
     End Sub
 
     ''' <summary>
-    ''' A line changed in the grid and saved without leaving its row is stored; a purchase without
-    ''' a yyyyMMdd date is refused with a message and nothing is stored.
+    ''' A line changed in the grid and saved without leaving its row is stored; a line typed into and
+    ''' erased (text and number) is not, and cell changes keep one blank line at the end; a purchase
+    ''' without a yyyyMMdd date is refused with a message and nothing is stored.
     ''' </summary>
     <Fact>
-    Public Sub Purchase_EditedLineSavedAndOneWithoutADateRefused()
+    Public Sub Purchase_EditedLineSavedErasedLineNotAndOneWithoutADateRefused()
         Dim No As String = Format(Now, "yyyyMMdd") & "001"
         SqlCommandFun("INSERT INTO D010_PurchaseManagement_Main (PurchaseNo, PurchaseControlDate) VALUES (@p0, @p1)", No, CInt(Format(Now, "yyyyMMdd")))
         SqlCommandFun("INSERT INTO D010_PurchaseManagement_Details (PurchaseNo, ItemNo, ProductNo, Quantity) VALUES (@p0, 1, 'P001', 10)", No)
@@ -175,6 +176,19 @@ Public Class RecordScreenTests
             Frm.DGDetails.EditingControl.Text = "12"
             Click(Frm.BindingNavigator1, "bnSave")
             Assert.Equal(12.0, SqlScalarFun("SELECT Quantity FROM D010_PurchaseManagement_Details"))
+            Assert.Equal(1, SqlScalarFun("SELECT COUNT(*) FROM D010_PurchaseManagement_Details"))
+
+            Click(Frm.BindingNavigator1, "bnEdit")
+            For Each Column As String In {"ProductNo", "Quantity"}
+                For Each Text As String In {"5", ""}
+                    Frm.DGDetails.CurrentCell = Frm.DGDetails.Rows(1).Cells(Column)
+                    Frm.DGDetails.BeginEdit(True)
+                    Frm.DGDetails.EditingControl.Text = Text
+                    Frm.DGDetails.EndEdit()
+                Next
+            Next
+            Assert.Equal(3, Frm.DGDetails.Rows.Count)      'the stored line, the erased one and one blank line
+            Click(Frm.BindingNavigator1, "bnSave")
             Assert.Equal(1, SqlScalarFun("SELECT COUNT(*) FROM D010_PurchaseManagement_Details"))
 
             Click(Frm.BindingNavigator1, "bnAddNew")
