@@ -258,11 +258,16 @@ Module M004_記錄畫面
     End Sub
 
     ''' <summary>
-    ''' 在明細表尾保留一行空白明細供輸入：表格所列 (DefaultView) 的最後一行不是空白明細時加一行。
+    ''' 在明細表尾保留一行空白明細供輸入：表格所列 (DefaultView) 的最後一行不是空白明細時加一行；
+    ''' 倒數第二行清空成空白明細時，表尾只留這一行。
     ''' </summary>
     Public Sub 補空白明細(ByVal Table As DataTable)
         Dim View As DataView = Table.DefaultView
-        If View.Count = 0 OrElse Not 是空白明細(View(View.Count - 1).Row) Then Table.Rows.Add()
+        If View.Count = 0 OrElse Not 是空白明細(View(View.Count - 1).Row) Then
+            Table.Rows.Add()
+        ElseIf View.Count > 1 AndAlso 是空白明細(View(View.Count - 2).Row) Then
+            View(View.Count - 1).Row.Delete()
+        End If
     End Sub
 
     ''' <summary>

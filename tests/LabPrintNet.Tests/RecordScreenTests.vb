@@ -187,7 +187,7 @@ Public Class RecordScreenTests
                     Frm.DGDetails.EndEdit()
                 Next
             Next
-            Assert.Equal(3, Frm.DGDetails.Rows.Count)      'the stored line, the erased one and one blank line
+            Assert.Equal(2, Frm.DGDetails.Rows.Count)      'the stored line and one blank line
             Click(Frm.BindingNavigator1, "bnSave")
             Assert.Equal(1, SqlScalarFun("SELECT COUNT(*) FROM D010_PurchaseManagement_Details"))
 
