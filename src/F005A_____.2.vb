@@ -512,17 +512,8 @@ Partial Public Class F005A_會計傳票
         顯示傳票(OID)
     End Sub
 
-    Private Sub bnMoveFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMoveFirst.Click
-        顯示傳票(清單移動(dgListGrid, 0, MyIDFieldName))
-    End Sub
-    Private Sub bnMovePrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMovePrevious.Click
-        顯示傳票(清單移動(dgListGrid, -1, MyIDFieldName))
-    End Sub
-    Private Sub bnMoveNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMoveNext.Click
-        顯示傳票(清單移動(dgListGrid, 1, MyIDFieldName))
-    End Sub
-    Private Sub bnMoveLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMoveLast.Click
-        顯示傳票(清單移動(dgListGrid, 2, MyIDFieldName))
+    Private Sub bnMove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMoveFirst.Click, bnMovePrevious.Click, bnMoveNext.Click, bnMoveLast.Click
+        顯示傳票(清單移動(dgListGrid, 移動方向(sender), MyIDFieldName))
     End Sub
 
     '輸入傳票編號後按 Enter 查詢
