@@ -233,6 +233,7 @@ Public Class F008_損益表
                     workTable.Rows.Add(WorkR)
                 End If
             End While
+            reader.Close() : conn.Close()
         End If
 
         SQL_String = "Select D001_AccountingSubject.* From D001_AccountingSubject Where  ((D001_AccountingSubject.AccountCode) Like '5%' ) AND (D001_AccountingSubject.LendingType=0 ) And (D001_AccountingSubject.ControlSubject=0 ) Order By D001_AccountingSubject.AccountCode"
@@ -266,6 +267,7 @@ Public Class F008_損益表
                     workTable.Rows.Add(WorkR)
                 End If
             End While
+            reader.Close() : conn.Close()
         End If
 
         ' Cost of sales is debits on LendingType -1 accounts minus credits on LendingType 0
@@ -324,6 +326,7 @@ Public Class F008_損益表
                     workTable.Rows.Add(WorkR)
                 End If
             End While
+            reader.Close() : conn.Close()
         End If
 
         SQL_String = "Select D001_AccountingSubject.* From D001_AccountingSubject Where  ((D001_AccountingSubject.AccountCode) Like '6%' ) AND (D001_AccountingSubject.LendingType=0 ) And (D001_AccountingSubject.ControlSubject=0 ) Order By D001_AccountingSubject.AccountCode"
@@ -357,6 +360,7 @@ Public Class F008_損益表
                     workTable.Rows.Add(WorkR)
                 End If
             End While
+            reader.Close() : conn.Close()
         End If
 
         ' Operating expenses use the same debit-minus-credit rule as cost of sales.
@@ -420,6 +424,7 @@ Public Class F008_損益表
                     workTable.Rows.Add(WorkR)
                 End If
             End While
+            reader.Close() : conn.Close()
         End If
 
         SQL_String = "Select D001_AccountingSubject.* From D001_AccountingSubject Where  ((D001_AccountingSubject.AccountCode) Like '7%' ) AND (D001_AccountingSubject.LendingType=-1 ) And (D001_AccountingSubject.ControlSubject=0 ) Order By D001_AccountingSubject.AccountCode"
@@ -449,6 +454,7 @@ Public Class F008_損益表
                     workTable.Rows.Add(WorkR)
                 End If
             End While
+            reader.Close() : conn.Close()
         End If
 
         ' Positive when non-operating income exceeds non-operating expenses, and then it raises
@@ -460,14 +466,14 @@ Public Class F008_損益表
         WorkR("ItemNo") = add_i
         WorkR("Title") = "04 營業外收入與費用"
         WorkR("Title2") = "營業外收入費用合計"
-        WorkR("TotalAmount3") = TotalCost1
+        WorkR("TotalAmount2") = TotalCost1
 
         Dim TotalCost2 As Decimal
         ' Pre-tax profit adds the non-operating net to operating profit, e.g. 250 + 30 = 280.
         TotalCost2 = Person銷貨收入 - total2 - total3 + TotalCost1
         WorkR("Title3") = "稅前純益"
-        ' TotalAmount3 is reassigned here, so this row carries pre-tax profit under the 稅前純益
-        ' label, with the non-operating net only named in Title2.
+        ' As in section 03, Title2's total is in TotalAmount2 and Title3's in TotalAmount3, so this
+        ' row carries both the non-operating net and pre-tax profit.
         WorkR("TotalAmount3") = TotalCost2
 
 
@@ -507,6 +513,7 @@ Public Class F008_損益表
                     workTable.Rows.Add(WorkR)
                 End If
             End While
+            reader.Close() : conn.Close()
         End If
 
         SQL_String = "Select D001_AccountingSubject.* From D001_AccountingSubject Where  ((D001_AccountingSubject.AccountCode) Like '8%' ) AND (D001_AccountingSubject.LendingType=0 ) And (D001_AccountingSubject.ControlSubject=0 ) Order By D001_AccountingSubject.AccountCode"
@@ -537,6 +544,7 @@ Public Class F008_損益表
                     workTable.Rows.Add(WorkR)
                 End If
             End While
+            reader.Close() : conn.Close()
         End If
 
         ' Net tax expense is the debit-side total minus the credit-side total under code 8.
@@ -549,7 +557,7 @@ Public Class F008_損益表
         WorkR("Amount1") = Totaldebit1
         WorkR("Amount2") = Totaldebit2
         WorkR("Title2") = "所得稅費用合計"
-        WorkR("TotalAmount3") = TotalCostM
+        WorkR("TotalAmount2") = TotalCostM
         ' 取百分比
         If Not Person銷貨收入 = 0 Then
             WorkR("Per_Cent") = RoundA((TotalCostM / Person銷貨收入) * 100, 2, 1)      '取百分比
@@ -629,6 +637,7 @@ Public Class F008_損益表
                     workTable.Rows.Add(WorkR)
                 End If
             End While
+            reader.Close() : conn.Close()
         End If
 
         SQL_String = "Select D001_AccountingSubject.* From D001_AccountingSubject Where  ((D001_AccountingSubject.AccountCode) Like '4%' ) AND (D001_AccountingSubject.LendingType=-1 ) And (D001_AccountingSubject.ControlSubject=0 ) Order By D001_AccountingSubject.AccountCode"
@@ -667,6 +676,7 @@ Public Class F008_損益表
                     workTable.Rows.Add(WorkR)
                 End If
             End While
+            reader.Close() : conn.Close()
         End If
 
         ' Net revenue is gross credits less deductions, e.g. 1050 - 50 = 1000; its Per_Cent is 100

@@ -61,7 +61,8 @@ Public Class ReportTests
 
     ''' <summary>
     ''' The income statement's sections give gross, operating, pre-tax and net profit with their
-    ''' shares of net sales (sales less returns).
+    ''' shares of net sales (sales less returns), beside the totals of sections 03 to 05; each
+    ''' section gives its connection back, so a pool of two serves the whole run.
     ''' </summary>
     <Fact>
     Public Sub IncomeStatement_GivesTheProfitsAndTheirShares()
@@ -77,6 +78,7 @@ Public Class ReportTests
             Frm.ComboBox2.Text = "001"
             Frm.DateTimePicker1.Value = #1/1/2026#
             Frm.DateTimePicker2.Value = #12/31/2026#
+            M001_StarModule.PwsSourceString &= ";Max Pool Size=2;Connect Timeout=3"
             Dim Report As ReportDocument = CloseDialog(Sub() Frm.損益計算2(#1/1/2026#, #12/31/2026#, "", "001", 0))
             Dim Figures = Report.DataSource.Rows.Cast(Of DataRow).
                 Where(Function(r) NoNull(r("Title2")) <> "" Or NoNull(r("Title3")) <> "").
@@ -84,8 +86,8 @@ Public Class ReportTests
             Assert.Equal({"01 營業收入|收益淨額|900|||100",
                           "02 營業成本|營業毛利|500|||55.56",
                           "03 營業費用|營業費用合計|200|營業純益|300|33.33",
-                          "04 營業外收入與費用|營業外收入費用合計||稅前純益|320|35.56",
-                          "05 所得稅費用|所得稅費用合計||本期純益|260|28.89"}, Figures.OrderBy(Function(f) f))
+                          "04 營業外收入與費用|營業外收入費用合計|20|稅前純益|320|35.56",
+                          "05 所得稅費用|所得稅費用合計|60|本期純益|260|28.89"}, Figures.OrderBy(Function(f) f))
             Assert.Equal("001", Text(Report, "Text22"))
         End Using
     End Sub
