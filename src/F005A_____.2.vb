@@ -86,15 +86,15 @@ Partial Public Class F005A_會計傳票
                 Exit Sub
             End If
             Dim mF004 As New F004_新增留言
-            mF004.TextBox1.Text = My.Resources.採購單號 & ": " & MyID & "需要修改，請取消核准。"
+            mF004.TextBox1.Text = My.Resources.會計傳票 & ": " & MyID & "需要修改，請取消核准。"
             mF004.ShowDialog()
         Else
             Dim mF004 As New F004_新增留言
             mF004.TextBox1.Text = My.Resources.會計傳票 & ": " & MyID & "已經建立， 等待您的核准?"
             mF004.ShowDialog()
             Dim SqlCommandStr As String
-            SqlCommandStr = "Update D010_PurchaseManagement_Main SET PurchaseCondition='" & My.Resources.待核准 & "' WHERE PurchaseNo='" & SqlQuote(MyID) & "'"
-            SqlCommandFun(SqlCommandStr)
+            SqlCommandStr = "Update D004_Subpoena_Main SET SubpoenaCondition=@p0 WHERE SubpoenaNo=@p1"
+            SqlCommandFun(SqlCommandStr, My.Resources.待核准, MyID)
         End If
     End Sub
 

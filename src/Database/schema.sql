@@ -12,7 +12,7 @@ CREATE TABLE EL17A (EL17A0 VARCHAR(20) NOT NULL, EL17A2 NVARCHAR(50) NOT NULL, E
 CREATE TABLE D001_AccountingSubject (AccountCode VARCHAR(20) NOT NULL PRIMARY KEY, AccountTitle NVARCHAR(50), LendingType INT, ControlSubject INT, SubjectType INT);
 
 -- 會計傳票
-CREATE TABLE D004_Subpoena_Main (SubpoenaNo VARCHAR(20) NOT NULL PRIMARY KEY, SubpoenaDate INT, SubpoenaType NVARCHAR(20), AccNo VARCHAR(20), AccountandUser NVARCHAR(50), Explain NVARCHAR(200), InsAndOutAcc INT, ApproveFlag INT DEFAULT 0, CreateUser NVARCHAR(50), CreateDate DATETIME, ModifyUser NVARCHAR(50), ModifyDate DATETIME);
+CREATE TABLE D004_Subpoena_Main (SubpoenaNo VARCHAR(20) NOT NULL PRIMARY KEY, SubpoenaDate INT, SubpoenaType NVARCHAR(20), AccNo VARCHAR(20), AccountandUser NVARCHAR(50), Explain NVARCHAR(200), InsAndOutAcc INT, ApproveFlag INT DEFAULT 0, SubpoenaCondition NVARCHAR(20), CreateUser NVARCHAR(50), CreateDate DATETIME, ModifyUser NVARCHAR(50), ModifyDate DATETIME);
 CREATE TABLE D004_Subpoena_Details (ItemNo INT NOT NULL, SubjectCode VARCHAR(20), SubjectName NVARCHAR(50), Borrow NVARCHAR(2), Amount FLOAT, Explain NVARCHAR(200), SubpoenaNo VARCHAR(20) NOT NULL, PRIMARY KEY (SubpoenaNo, ItemNo));
 
 -- 年度結轉：已結轉的年度，與各科目各方結轉到下一年度的金額

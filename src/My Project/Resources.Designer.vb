@@ -50,12 +50,6 @@ Namespace My.Resources
             End Get
         End Property
 
-        Friend ReadOnly Property 採購單號() As String
-            Get
-                Return ResourceManager.GetString("採購單號", resourceCulture)
-            End Get
-        End Property
-
         Friend ReadOnly Property 會計傳票() As String
             Get
                 Return ResourceManager.GetString("會計傳票", resourceCulture)

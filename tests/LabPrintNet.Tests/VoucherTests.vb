@@ -125,11 +125,12 @@ Public Class VoucherTests
 
     ''' <summary>
     ''' A supervisor approves and takes the approval back; a clerk may not. Applying for approval
-    ''' stores its message.
+    ''' stores its message and marks the voucher, not a purchase of the same number, 待核准.
     ''' </summary>
     <Fact>
     Public Sub ApproveAndApplyFor()
         AddVoucher(Today & "001", CInt(Today), 0, "1101", "借", 10, "4101", "貸", 10)
+        SqlCommandFun("INSERT INTO D010_PurchaseManagement_Main (PurchaseNo, PurchaseCondition) VALUES (@p0, '')", Today & "001")
         Using Frm As New F005A_會計傳票
             Frm.Show()
             Frm.bnApprov.PerformClick()
@@ -144,6 +145,8 @@ Public Class VoucherTests
 
             Assert.Contains("等待您的核准", CStr(CloseDialog(Sub() Frm.bnApplyfor.PerformClick())))
             Assert.Equal("clerk", SqlScalarFun("SELECT Sender FROM A002_Message"))
+            Assert.Equal(Global.LabPrintNet.My.Resources.待核准, SqlScalarFun("SELECT SubpoenaCondition FROM D004_Subpoena_Main"))
+            Assert.Equal("", SqlScalarFun("SELECT PurchaseCondition FROM D010_PurchaseManagement_Main"))
         End Using
     End Sub
 End Class
