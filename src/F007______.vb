@@ -335,6 +335,7 @@ Public Class F007_分類帳報表
                     End Using
 
                 End While
+                A3.Close() : A1.Close()
                 ' i counts accounts read, not voucher lines. It is 0 only when no account matched
                 ' the filter, and the method then returns without opening a report.
                 If i = 0 Then
@@ -367,7 +368,7 @@ Public Class F007_分類帳報表
                     SumAmount = 取得科目合計(IIf(A3("LendingType") = True, "借", "貸"), NoNull(A3("AccountCode")), D3, D4, LastYear - 1, TypeNo, int_OutSideBook) - 取得科目合計(IIf(A3("LendingType") = True, "貸", "借"), NoNull(A3("AccountCode")), D3, D4, LastYear - 1, TypeNo, int_OutSideBook)
 
                     MyQueryString = " And (D004_Subpoena_Details.SubjectCode like  @SubjectCode ) "
-                    m1 = "Select D004_Subpoena_Details.Explain AS SubpoenaNo,D004_Subpoena_Details.Explain AS Explain1," _
+                    m1 = "Select D004_Subpoena_Details.Explain AS Explain1," _
                   & "D004_Subpoena_Main.*,D004_Subpoena_Details.* From D004_Subpoena_Main,D004_Subpoena_Details " _
                   & "Where  (D004_Subpoena_Main.SubpoenaDate >= " & Format(D1, "yyyyMMdd") & " ) And  (D004_Subpoena_Main.SubpoenaDate <=" & Format(D2, "yyyyMMdd") & " ) " _
                   & MyQueryString _
@@ -495,6 +496,7 @@ Public Class F007_分類帳報表
                     End Using
 
                 End While
+                A3.Close() : A1.Close()
                 If i = 0 Then
                     MsgBox("查無資料。")
                     Exit Sub
