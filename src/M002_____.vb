@@ -89,6 +89,7 @@ Module M002_圖片處理
             End Select
         Catch ex As Exception
             MsgBox(ex.Message)
+            FileSize = -1
         End Try
     End Function
 
