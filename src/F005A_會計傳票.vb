@@ -92,9 +92,7 @@ Partial Public Class F005A_會計傳票
             Dim mF004 As New F004_新增留言
             mF004.TextBox1.Text = My.Resources.會計傳票 & ": " & MyID & "已經建立， 等待您的核准?"
             mF004.ShowDialog()
-            Dim SqlCommandStr As String
-            SqlCommandStr = "Update D004_Subpoena_Main SET SubpoenaCondition=@p0 WHERE SubpoenaNo=@p1"
-            SqlCommandFun(SqlCommandStr, My.Resources.待核准, MyID)
+            SqlCommandFun("Update D004_Subpoena_Main SET SubpoenaCondition=@p0 WHERE SubpoenaNo=@p1", My.Resources.待核准, MyID)
         End If
     End Sub
 
@@ -112,7 +110,7 @@ Partial Public Class F005A_會計傳票
         DateStart = Format(DateTimePicker1.Value, "yyyyMMdd")
         DateEnd = Format(DateTimePicker2.Value, "yyyyMMdd")
         SqlStr = ""
-        Select Case ComboBox1.Text.ToString
+        Select Case ComboBox1.Text
             Case "傳票編號", "传票编号"
                 SortStr = " ORDER BY SubpoenaNo"
             Case "傳票日期", "传票日期"
@@ -176,7 +174,7 @@ Partial Public Class F005A_會計傳票
         If SqlStr2 <> "" Then SqlStr2 = " AND  " & SqlStr2
         SqlStr1 = ""
 
-        Select Case ComboBox1.Text.ToString    '排列順序
+        Select Case ComboBox1.Text    '排列順序
             Case "傳票編號", "传票编号"
                 SortStr = " ORDER BY SubpoenaNo"
             Case "傳票日期", "传票日期"
@@ -222,22 +220,22 @@ Partial Public Class F005A_會計傳票
         Dim i As Integer
         ' Only the direction cell of the first row is tested here; if it is empty the function
         ' returns an empty string and leaves the save button as it was.
-        If DGDetails.Rows(i).Cells(3).Value Is Nothing Then
+        If DGDetails.Rows(i).Cells(D_借貸).Value Is Nothing Then
             Return ""
         End If
         Total = 0
         Return_Total = 0
         ' The loop stops one short of Rows.Count, so the trailing grid row is never summed.
         For i = 0 To DGDetails.Rows.Count - 2
-            Select Case DGDetails.Rows(i).Cells(3).Value.ToString
+            Select Case DGDetails.Rows(i).Cells(D_借貸).Value.ToString
                 ' Debit lines are aligned left and credit lines right, so the two sides can be
                 ' told apart in the grid.
                 Case "借", "借", "借", "借"
-                    Total += Val(DGDetails.Rows(i).Cells(4).Value.ToString)
-                    DGDetails.Rows(i).Cells(3).Style.Alignment = DataGridViewContentAlignment.MiddleLeft
+                    Total += Val(DGDetails.Rows(i).Cells(D_金額).Value.ToString)
+                    DGDetails.Rows(i).Cells(D_借貸).Style.Alignment = DataGridViewContentAlignment.MiddleLeft
                 Case "貸", "_貸", "贷", "_贷"
-                    Return_Total += Val(DGDetails.Rows(i).Cells(4).Value.ToString)
-                    DGDetails.Rows(i).Cells(3).Style.Alignment = DataGridViewContentAlignment.MiddleRight
+                    Return_Total += Val(DGDetails.Rows(i).Cells(D_金額).Value.ToString)
+                    DGDetails.Rows(i).Cells(D_借貸).Style.Alignment = DataGridViewContentAlignment.MiddleRight
                 Case Else
             End Select
         Next
@@ -266,14 +264,13 @@ Partial Public Class F005A_會計傳票
         Me.Label2.Text = 借貸平衡檢查()
     End Sub
     Public Function GetNewId() As String
-        Return 取得依日期單據編號(MyTableName, MyIDFieldName, Val(MaskedTextBox1.Text.ToString))
+        Return 取得依日期單據編號(MyTableName, MyIDFieldName, Val(MaskedTextBox1.Text))
     End Function
-    Sub ComBo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        Dim pp As String
-        Dim Q As Char
+    Sub DGDetails_EditingControl_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        Dim ColumnName As String
         Dim QQ As Integer
-        pp = DGDetails.Columns(DGDetails.CurrentCell.ColumnIndex).Name
-        Select Case pp
+        ColumnName = DGDetails.Columns(DGDetails.CurrentCell.ColumnIndex).Name
+        Select Case ColumnName
             Case "SubjectCode"
                 ' The first digit of the account code picks the account tab, so a code starting
                 ' with 3 selects tab index 2; a first character of 0 or a non-digit leaves the tab
@@ -287,11 +284,10 @@ Partial Public Class F005A_會計傳票
                     End If
                 End If
             Case "Borrow"
-                Q = e.KeyChar
-                QQ = Asc(Q.ToString)
+                QQ = Asc(e.KeyChar)
                 ' The space bar (character 32) switches the line between debit and credit, and the
                 ' space itself is not entered.
-                If QQ = 32 Then
+                If QQ = Keys.Space Then
                     e.KeyChar = ""
                     If sender.text = "借" Or sender.text = "借" Then
                         sender.text = My.Resources.貸
@@ -324,9 +320,9 @@ Partial Public Class F005A_會計傳票
         AfterOpenMdb()
         ' This uses the same index in the grid as in the table, which assumes the grid shows the
         ' Details rows in the same order.
-        DGDetails.Rows(i).Cells(3).Selected = True
+        DGDetails.Rows(i).Cells(D_借貸).Selected = True
         ' A new line defaults to debit, and the totals are computed again after the change.
-        DGDetails.Rows(i).Cells(3).Value = "借"
+        DGDetails.Rows(i).Cells(D_借貸).Value = "借"
         AfterOpenMdb()
     End Sub
     '從檢調表雙擊叫出
@@ -429,8 +425,8 @@ Partial Public Class F005A_會計傳票
 
     '明細輸入時 借貸切換與科目分頁
     Private Sub DGDetails_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles DGDetails.EditingControlShowing
-        RemoveHandler e.Control.KeyPress, AddressOf ComBo_KeyPress
-        AddHandler e.Control.KeyPress, AddressOf ComBo_KeyPress
+        RemoveHandler e.Control.KeyPress, AddressOf DGDetails_EditingControl_KeyPress
+        AddHandler e.Control.KeyPress, AddressOf DGDetails_EditingControl_KeyPress
     End Sub
 
     '明細異動後補空白明細、重算借貸
@@ -552,7 +548,7 @@ Partial Public Class F005A_會計傳票
 #End Region
 End Class
 #Region "     日曆欄       "
-Public Class CalendarColumn1    '//用來顯示行事曆
+Public Class CalendarColumn    '//用來顯示行事曆
     Inherits DataGridViewColumn
     Public Sub New()
         MyBase.New(New CalendarCell)
@@ -589,15 +585,15 @@ Public Class CalendarCell  '//用來顯示行事曆
 
         If NoNull(Me.Value) <> "" Then
 
-            Dim Value As String
+            Dim DateText As String
             If IsDate(Me.Value) Then
-                Value = Me.Value
+                DateText = Me.Value
             Else
                 ' A value that is not a date is taken as yyyyMMdd and rewritten as yyyy/MM/dd; a
                 ' shorter or non-numeric value makes CDate throw.
-                Value = Left(Me.Value, 4) & "/" & Mid(Me.Value, 5, 2) & "/" & Right(Me.Value, 2)   '右邊2位數 正確  
+                DateText = Left(Me.Value, 4) & "/" & Mid(Me.Value, 5, 2) & "/" & Right(Me.Value, 2)   '右邊2位數 正確  
             End If
-            ctl.Value = CDate(Value)
+            ctl.Value = CDate(DateText)
         End If
     End Sub
     Public Overrides ReadOnly Property EditType() As System.Type

@@ -6,11 +6,11 @@ Public Class CalendarColumnTests
     ''' written back to the cell.
     ''' </summary>
     <Fact>
-    Public Sub CalendarColumn1_EditsACellDate()
+    Public Sub CalendarColumn_EditsACellDate()
         Using Frm As New Form
             Dim Grid As New DataGridView With {.Dock = DockStyle.Fill}
             Frm.Controls.Add(Grid)
-            Grid.Columns.Add(New CalendarColumn1 With {.Name = "SubpoenaDate"})
+            Grid.Columns.Add(New CalendarColumn With {.Name = "SubpoenaDate"})
             Grid.Rows.Add()
             Grid.Rows(0).Cells(0).Value = "20261215"
             Frm.Show()
@@ -25,8 +25,8 @@ Public Class CalendarColumnTests
     End Sub
 
     <Fact>
-    Public Sub CalendarColumn1_RefusesAnotherCellTemplate()
-        Dim Column As New CalendarColumn1
+    Public Sub CalendarColumn_RefusesAnotherCellTemplate()
+        Dim Column As New CalendarColumn
         Assert.Throws(Of InvalidCastException)(Sub() Column.CellTemplate = New DataGridViewCheckBoxCell)
     End Sub
 End Class
