@@ -46,7 +46,6 @@ Public Class F006_日記帳報表
         Dim cnt As Integer
         Do While dr.Read
             Dim drNew As DataRow = workTable.NewRow
-            workTable.NewRow()
             cnt = cnt + 1
             ' ItemNo is a running count from 1 per call, which keeps the unique key valid because
             ' each call gets a fresh table.
@@ -135,11 +134,11 @@ Public Class F006_日記帳報表
             內外帳 = "AND (InsAndOutAcc=1 OR InsAndOutAcc =2) "
         End If
 
-        Dim OrderStr As String
+        Dim SqlStr As String
       
         ' Main and detail both have Explain, so the aliases keep them apart as Explain and
         ' Explain1. The date range includes both ends.
-        OrderStr = " SELECT D004_Subpoena_Main.SubpoenaNo AS SubpoenaNo , D004_Subpoena_Main.Explain AS " & _
+        SqlStr = " SELECT D004_Subpoena_Main.SubpoenaNo AS SubpoenaNo , D004_Subpoena_Main.Explain AS " & _
                    " Explain, D004_Subpoena_Details.Explain AS  Explain1, D004_Subpoena_Main.* ," & _
                    "D004_Subpoena_Details.*  FROM D004_Subpoena_Main D004_Subpoena_Main INNER JOIN D004_Subpoena_Details D004_Subpoena_Details ON " & _
                     "D004_Subpoena_Main.SubpoenaNo=D004_Subpoena_Details.SubpoenaNo " & _
@@ -149,7 +148,7 @@ Public Class F006_日記帳報表
                 Using Pws As New SqlClient.SqlConnection(PwsSourceString)
                     Pws.Open()
                     Dim WorkCMDPw As SqlClient.SqlCommand
-                    WorkCMDPw = New SqlClient.SqlCommand(OrderStr, Pws)
+                    WorkCMDPw = New SqlClient.SqlCommand(SqlStr, Pws)
                     If SubNo <> "" Then WorkCMDPw.Parameters.AddWithValue("@SubjectCode", SubNo)
                     If AccID <> "" Then WorkCMDPw.Parameters.AddWithValue("@AccNo", AccID)
                     WorkCMDPw.ExecuteNonQuery()
@@ -167,7 +166,7 @@ Public Class F006_日記帳報表
                 Using Pws As New OleDb.OleDbConnection(BuilderPw.ConnectionString)
                     Pws.Open()
                     Dim WorkCMDPw As OleDb.OleDbCommand
-                    WorkCMDPw = New OleDb.OleDbCommand(OrderStr, Pws)
+                    WorkCMDPw = New OleDb.OleDbCommand(SqlStr, Pws)
                     If SubNo <> "" Then WorkCMDPw.Parameters.AddWithValue("@SubjectCode", SubNo)
                     If AccID <> "" Then WorkCMDPw.Parameters.AddWithValue("@AccNo", AccID)
                     WorkCMDPw.ExecuteNonQuery()

@@ -5,7 +5,7 @@ Imports System.Data.SqlClient
 Public Class F007_分類帳報表
     Inherits A001_DialogFrmBase
 
-    Private Sub P007_分類帳報表_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub F007_分類帳報表_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The start date is set to the first day of the current month. The "yyyy/MM/01" string is
         ' converted to a Date on assignment.
         DateTimePicker1.Value = Format(Now, "yyyy/MM/") & "01"
@@ -87,16 +87,16 @@ Public Class F007_分類帳報表
 
             Label6.Visible = True
             ' The year of D1 as a number. For example, a D1 in 2024 passes 2024.
-            Dim LastYear As String = 取得查詢起始年度(Val(Format(D1, "yyyy")))
+            Dim 起始年度 As String = 取得查詢起始年度(Val(Format(D1, "yyyy")))
             Dim A1, A2 As Object
             Dim D3 As Date
 
             ' 取得查詢起始年度 returning 0 marks the first year on record. The opening span then starts at
-            ' 1999/01/01; otherwise it starts on January 1 of LastYear.
-            If LastYear = 0 Then '查詢的是第一年份，所以設為最早的時間。
+            ' 1999/01/01; otherwise it starts on January 1 of 起始年度.
+            If 起始年度 = 0 Then '查詢的是第一年份，所以設為最早的時間。
                 D3 = "1999/01/01"
             Else
-                D3 = LastYear & "/01/01"
+                D3 = 起始年度 & "/01/01"
             End If
 
             Dim D4 As Date = 取得前一天(D1)
@@ -182,9 +182,9 @@ Public Class F007_分類帳報表
                     Borrow1Amount = 0
                     Borrow2Amount = 0
                     ' Opening balance for this account: its own side less the other. The own side is 借 when
-                    ' LendingType is True, else 貸. The span is D3 to D4, and LastYear - 1 relies on implicit
+                    ' LendingType is True, else 貸. The span is D3 to D4, and 起始年度 - 1 relies on implicit
                     ' string-to-number conversion: "2023" gives 2022, and 0 gives -1.
-                    SumAmount = 取得科目合計(IIf(A3("LendingType") = True, "借", "貸"), NoNull(A3("AccountCode")), D3, D4, LastYear - 1, TypeNo, int_OutSideBook) - 取得科目合計(IIf(A3("LendingType") = True, "貸", "借"), NoNull(A3("AccountCode")), D3, D4, LastYear - 1, TypeNo, int_OutSideBook)
+                    SumAmount = 取得科目合計(IIf(A3("LendingType") = True, "借", "貸"), NoNull(A3("AccountCode")), D3, D4, 起始年度 - 1, TypeNo, int_OutSideBook) - 取得科目合計(IIf(A3("LendingType") = True, "貸", "借"), NoNull(A3("AccountCode")), D3, D4, 起始年度 - 1, TypeNo, int_OutSideBook)
 
                     ' The parameter is the account code followed by %, so the LIKE also matches
                     ' every sub-account that starts with it. One account can therefore yield
@@ -211,15 +211,14 @@ Public Class F007_分類帳報表
                         Dim A30 As SqlDataReader = A2.ExecuteReader()
 
                         Dim WorkAccountCode As String = ""
-                        Dim FI2 As Boolean = False
+                        Dim HasLines As Boolean = False
                         While A30.Read()
                             Application.DoEvents()
-                            FI2 = True
+                            HasLines = True
 
                             If WorkAccountCode <> NoNull(A30("SubjectCode")) Then
                                 WorkAccountCode = NoNull(A30("SubjectCode"))
                                 Dim NewRow As DataRow = myTable.NewRow
-                                myTable.NewRow()
                                 ItemID = ItemID + 1
                                 NewRow("ItemNo") = ItemID
                                 NewRow("SubjectCode") = NoNull(A30("SubjectCode"))
@@ -237,7 +236,6 @@ Public Class F007_分類帳報表
                             End If
 
                             Dim NewRow1 As DataRow = myTable.NewRow
-                            myTable.NewRow()
                             ItemID = ItemID + 1
                             '傳票 序號答字日期科目代號科目名稱摘要借出 借入餘額
                             'ItemNo,SubpoenaNo,SubpoenaDate,SubjectCode,SubjectName,
@@ -293,12 +291,11 @@ Public Class F007_分類帳報表
                         ' An account with no voucher lines in the range still gets a 期初 row when
                         ' its opening balance is above zero. A zero or negative opening balance
                         ' with no activity produces no 期初 row.
-                        If FI2 = False AndAlso SumAmount > 0 Then
+                        If HasLines = False AndAlso SumAmount > 0 Then
 
                             WorkAccountCode = NoNull(A3("AccountCode"))
 
                             Dim NewRow As DataRow = myTable.NewRow
-                            myTable.NewRow()
                             ItemID = ItemID + 1
                             NewRow("ItemNo") = ItemID
                             NewRow("SubjectCode") = NoNull(A3("AccountCode"))
@@ -313,7 +310,6 @@ Public Class F007_分類帳報表
                         ' 借-side account with 借 200 and 貸 50 it shows 150; on a 貸-side account the
                         ' same lines show -150.
                         Dim NewRow2 As DataRow = myTable.NewRow
-                        myTable.NewRow()
                         ItemID = ItemID + 1
                         NewRow2("ItemNo") = ItemID
                         NewRow2("Amount1") = Borrow1Amount
@@ -365,7 +361,7 @@ Public Class F007_分類帳報表
                     Application.DoEvents()
                     Borrow1Amount = 0
                     Borrow2Amount = 0
-                    SumAmount = 取得科目合計(IIf(A3("LendingType") = True, "借", "貸"), NoNull(A3("AccountCode")), D3, D4, LastYear - 1, TypeNo, int_OutSideBook) - 取得科目合計(IIf(A3("LendingType") = True, "貸", "借"), NoNull(A3("AccountCode")), D3, D4, LastYear - 1, TypeNo, int_OutSideBook)
+                    SumAmount = 取得科目合計(IIf(A3("LendingType") = True, "借", "貸"), NoNull(A3("AccountCode")), D3, D4, 起始年度 - 1, TypeNo, int_OutSideBook) - 取得科目合計(IIf(A3("LendingType") = True, "貸", "借"), NoNull(A3("AccountCode")), D3, D4, 起始年度 - 1, TypeNo, int_OutSideBook)
 
                     MyQueryString = " And (D004_Subpoena_Details.SubjectCode like  @SubjectCode ) "
                     m1 = "Select D004_Subpoena_Details.Explain AS Explain1," _
@@ -389,15 +385,14 @@ Public Class F007_分類帳報表
                         Dim A30 As OleDbDataReader = A2.ExecuteReader()
 
                         Dim WorkAccountCode As String = ""
-                        Dim FI2 As Boolean = False
+                        Dim HasLines As Boolean = False
                         While A30.Read()
                             Application.DoEvents()
-                            FI2 = True
+                            HasLines = True
 
                             If WorkAccountCode <> NoNull(A30("SubjectCode")) Then
                                 WorkAccountCode = NoNull(A30("SubjectCode"))
                                 Dim NewRow As DataRow = myTable.NewRow
-                                myTable.NewRow()
                                 ItemID = ItemID + 1
                                 NewRow("ItemNo") = ItemID
                                 NewRow("SubjectCode") = NoNull(A30("SubjectCode"))
@@ -411,7 +406,6 @@ Public Class F007_分類帳報表
                             End If
 
                             Dim NewRow1 As DataRow = myTable.NewRow
-                            myTable.NewRow()
                             ItemID = ItemID + 1
                             '傳票 序號答字日期科目代號科目名稱摘要借出 借入餘額
                             'ItemNo,SubpoenaNo,SubpoenaDate,SubjectCode,SubjectName,
@@ -459,12 +453,11 @@ Public Class F007_分類帳報表
                             Application.DoEvents()
 
                         End While
-                        If FI2 = False AndAlso SumAmount > 0 Then
+                        If HasLines = False AndAlso SumAmount > 0 Then
 
                             WorkAccountCode = NoNull(A3("AccountCode"))
 
                             Dim NewRow As DataRow = myTable.NewRow
-                            myTable.NewRow()
                             ItemID = ItemID + 1
                             NewRow("ItemNo") = ItemID
                             NewRow("SubjectCode") = NoNull(A3("AccountCode"))
@@ -475,7 +468,6 @@ Public Class F007_分類帳報表
                             Application.DoEvents()
                         End If
                         Dim NewRow2 As DataRow = myTable.NewRow
-                        myTable.NewRow()
                         ItemID = ItemID + 1
                         NewRow2("ItemNo") = ItemID
                         NewRow2("Amount1") = Borrow1Amount
@@ -514,8 +506,8 @@ Public Class F007_分類帳報表
             ' heading.
             Frm_DeliveryReport2.列印分類帳1(myTable, D1 & " ~ " & D2, ComboBox2.Text)
 
-        Catch eeee As Exception
-            MsgBox(eeee.Message)
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

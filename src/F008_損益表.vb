@@ -12,7 +12,7 @@ Public Class F008_損益表
     Inherits A001_DialogFrmBase
 
 
-    Private Sub P007_分類帳報表_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub F008_損益表_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' 將日期區間設定為 "今年度1月1日" 至 "今天" 
         DateTimePicker1.Value = Format(Now, "yyyy") & "/01/01"
         DateTimePicker2.Value = Now
@@ -79,10 +79,10 @@ Public Class F008_損益表
         Else 'Access 版
             ' In the Access branch PwsSourceString is used as the data source of the Jet 4.0
             ' provider rather than as a SQL Server connection string.
-            Dim MyConnectString As New OleDb.OleDbConnectionStringBuilder
-            MyConnectString.Provider = "Microsoft.Jet.OLEDB.4.0"
-            MyConnectString.DataSource = PwsSourceString
-            Using conn As Object = New OleDb.OleDbConnection(MyConnectString.ConnectionString)
+            Dim Builder As New OleDb.OleDbConnectionStringBuilder
+            Builder.Provider = "Microsoft.Jet.OLEDB.4.0"
+            Builder.DataSource = PwsSourceString
+            Using conn As Object = New OleDb.OleDbConnection(Builder.ConnectionString)
                 conn.Open()
                 Dim cmd As OleDb.OleDbCommand = New OleDb.OleDbCommand(SQL_String, conn)
                 cmd.ExecuteNonQuery()
@@ -162,7 +162,6 @@ Public Class F008_損益表
 
         Dim WorkR As DataRow
         Dim workTable As DataTable = GetWorkTable()
-        Dim workRow As DataRow
 
         Dim reader As SqlDataReader
         Dim cmd, conn As Object
@@ -198,7 +197,7 @@ Public Class F008_損益表
 
         Dim total3 As Decimal
         Dim total2 As Decimal
-        Dim TotalCost1 As Decimal
+        Dim NonOperatingNet As Decimal
         Dim GrossProfit As Decimal
 
         Dim Totaldebit1 As Decimal = 0
@@ -222,7 +221,6 @@ Public Class F008_損益表
                 If Not debit = 0 Then
 
                     WorkR = workTable.NewRow
-                    workRow = workTable.NewRow
                     add_i = add_i + 1
                     WorkR("ItemNo") = add_i
                     WorkR("Title") = "02 營業成本"             '  02 銷貨成本
@@ -256,7 +254,6 @@ Public Class F008_損益表
                 If Not debit = 0 Then
 
                     WorkR = workTable.NewRow
-                    workRow = workTable.NewRow
                     add_i = add_i + 1
                     WorkR("ItemNo") = add_i
                     WorkR("Title") = "02 營業成本" '  02 銷貨成本
@@ -278,7 +275,6 @@ Public Class F008_損益表
 
 
         WorkR = workTable.NewRow
-        workRow = workTable.NewRow
         add_i = add_i + 1
         WorkR("ItemNo") = add_i
         WorkR("Title") = "02 營業成本"
@@ -313,7 +309,6 @@ Public Class F008_損益表
                 If Not debit = 0 Then
 
                     WorkR = workTable.NewRow
-                    workRow = workTable.NewRow
                     add_i = add_i + 1
                     WorkR("ItemNo") = add_i
                     WorkR("Title") = "03 營業費用"
@@ -346,7 +341,6 @@ Public Class F008_損益表
                 If Not debit = 0 Then
 
                     WorkR = workTable.NewRow
-                    workRow = workTable.NewRow
                     add_i = add_i + 1
                     WorkR("ItemNo") = add_i
                     WorkR("Title") = "03 營業費用"
@@ -367,7 +361,6 @@ Public Class F008_損益表
         total3 = Totaldebit1 - Totaldebit2      '營業費用
 
         WorkR = workTable.NewRow
-        workRow = workTable.NewRow
         add_i = add_i + 1
         WorkR("ItemNo") = add_i
         WorkR("Title2") = "營業費用合計"
@@ -444,7 +437,6 @@ Public Class F008_損益表
                 If Not debit = 0 Then
 
                     WorkR = workTable.NewRow
-                    workRow = workTable.NewRow
                     add_i = add_i + 1
                     WorkR("ItemNo") = add_i
                     WorkR("Title") = "04 營業外收入與費用"
@@ -459,26 +451,25 @@ Public Class F008_損益表
 
         ' Positive when non-operating income exceeds non-operating expenses, and then it raises
         ' pre-tax profit.
-        TotalCost1 = Totaldebit1 - Totaldebit2      '營外收入與費用合計
+        NonOperatingNet = Totaldebit1 - Totaldebit2      '營外收入與費用合計
         WorkR = workTable.NewRow
-        workRow = workTable.NewRow
         add_i = add_i + 1
         WorkR("ItemNo") = add_i
         WorkR("Title") = "04 營業外收入與費用"
         WorkR("Title2") = "營業外收入費用合計"
-        WorkR("TotalAmount2") = TotalCost1
+        WorkR("TotalAmount2") = NonOperatingNet
 
-        Dim TotalCost2 As Decimal
+        Dim PreTaxProfit As Decimal
         ' Pre-tax profit adds the non-operating net to operating profit, e.g. 250 + 30 = 280.
-        TotalCost2 = Person銷貨收入 - total2 - total3 + TotalCost1
+        PreTaxProfit = Person銷貨收入 - total2 - total3 + NonOperatingNet
         WorkR("Title3") = "稅前純益"
         ' As in section 03, Title2's total is in TotalAmount2 and Title3's in TotalAmount3, so this
         ' row carries both the non-operating net and pre-tax profit.
-        WorkR("TotalAmount3") = TotalCost2
+        WorkR("TotalAmount3") = PreTaxProfit
 
 
         If Not Person銷貨收入 = 0 Then
-            WorkR("Per_Cent") = RoundA((TotalCost2 / Person銷貨收入) * 100, 2, 1)      '取百分比
+            WorkR("Per_Cent") = RoundA((PreTaxProfit / Person銷貨收入) * 100, 2, 1)      '取百分比
         End If
 
         workTable.Rows.Add(WorkR)
@@ -502,7 +493,6 @@ Public Class F008_損益表
                 If Not debit = 0 Then
 
                     WorkR = workTable.NewRow
-                    workRow = workTable.NewRow
 
                     add_i = add_i + 1
                     WorkR("ItemNo") = add_i
@@ -533,7 +523,6 @@ Public Class F008_損益表
                 If Not debit = 0 Then
 
                     WorkR = workTable.NewRow
-                    workRow = workTable.NewRow
 
                     add_i = add_i + 1
                     WorkR("ItemNo") = add_i
@@ -550,7 +539,6 @@ Public Class F008_損益表
         ' Net tax expense is the debit-side total minus the credit-side total under code 8.
         Dim TotalCostM As Decimal = Totaldebit1 - Totaldebit2      '所得稅費用合計
         WorkR = workTable.NewRow
-        workRow = workTable.NewRow
         add_i = add_i + 1
         WorkR("ItemNo") = add_i
         WorkR("Title") = "05 所得稅費用"
@@ -564,7 +552,7 @@ Public Class F008_損益表
         End If
 
         '本期純益
-        Dim Totalprofit As Decimal = Person銷貨收入 - total2 - total3 + TotalCost1 - TotalCostM
+        Dim Totalprofit As Decimal = Person銷貨收入 - total2 - total3 + NonOperatingNet - TotalCostM
         WorkR("Title3") = "本期純益"
         WorkR("TotalAmount3") = Totalprofit
         ' 取百分比
@@ -618,7 +606,6 @@ Public Class F008_損益表
                 If Not debit = 0 Then
 
                     WorkR = workTable.NewRow
-                    workTable.NewRow
                     add_i = add_i + 1
                     WorkR("ItemNo") = add_i
                     WorkR("Title") = "01 營業收入"
@@ -652,13 +639,12 @@ Public Class F008_損益表
                 i += 1
                 ProgressBar1.Value = i
                 Application.DoEvents()
-                debit = 取得科目借貸加總("借", NoNull(reader.Item("AccountCode").ToString), DataStar, DataEnd, AccNo, InsAndOutAcc)   '銷貨_收入減項
+                debit = 取得科目借貸加總("借", NoNull(reader.Item("AccountCode")), DataStar, DataEnd, AccNo, InsAndOutAcc)   '銷貨_收入減項
                 total1 = total1 + debit
                 ' 若有金額
                 If Not debit = 0 Then
 
                     WorkR = workTable.NewRow
-                    workTable.NewRow
                     add_i = add_i + 1
                     WorkR("ItemNo") = add_i
                     WorkR("Title") = "01 營業收入"
@@ -681,24 +667,23 @@ Public Class F008_損益表
 
         ' Net revenue is gross credits less deductions, e.g. 1050 - 50 = 1000; its Per_Cent is 100
         ' when it equals the net sales passed in.
-        Dim work1 As Decimal = total4 - total1
+        Dim NetRevenue As Decimal = total4 - total1
         WorkR = workTable.NewRow
-        workTable.NewRow
         add_i = add_i + 1
         WorkR("ItemNo") = add_i
         WorkR("Amount1") = total1
         WorkR("Amount2") = total4
         WorkR("Title") = "01 營業收入"
         WorkR("Title2") = "收益淨額"
-        WorkR("TotalAmount2") = work1
+        WorkR("TotalAmount2") = NetRevenue
         '取百分比
         If Not Person銷貨收入 = 0 Then
-            WorkR("Per_Cent") = RoundA((work1 / Person銷貨收入) * 100, 2, 1)
+            WorkR("Per_Cent") = RoundA((NetRevenue / Person銷貨收入) * 100, 2, 1)
         End If
 
         workTable.Rows.Add(WorkR)
         Application.DoEvents()
-        Return work1
+        Return NetRevenue
 
     End Function
 End Class
