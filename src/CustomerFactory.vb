@@ -90,12 +90,12 @@ Module CustomerFactory
                 End Using
             Else
                 'Access Select
-                Dim Conn As New OleDb.OleDbConnectionStringBuilder
+                Dim Builder As New OleDb.OleDbConnectionStringBuilder
                 Dim mOLEComm As OleDb.OleDbCommand
                 Dim mmOLEDr As OleDb.OleDbDataReader
-                Conn.Provider = "Microsoft.Jet.OLEDB.4.0"
-                Conn.DataSource = PwsSourceString
-                Using oleConn As New OleDb.OleDbConnection(Conn.ConnectionString)
+                Builder.Provider = "Microsoft.Jet.OLEDB.4.0"
+                Builder.DataSource = PwsSourceString
+                Using oleConn As New OleDb.OleDbConnection(Builder.ConnectionString)
                     oleConn.Open()
                     mOLEComm = New OleDb.OleDbCommand(sqlx, oleConn)
                     mmOLEDr = mOLEComm.ExecuteReader
@@ -122,11 +122,11 @@ Module CustomerFactory
     End Function
 
     ''' <summary>
-    ''' Reloads listBo with the names of staff whose EL17A13 is null or empty. When Ft is given,
+    ''' Reloads Comb with the names of staff whose EL17A13 is null or empty. When Ft is given,
     ''' only names linked to an EL17 row whose EL171 starts with Ft are loaded, without duplicates.
     ''' Errors appear in a message box, and any names added before the failure stay in the list.
     ''' </summary>
-    Public Sub 載入員工資料comb(ByVal listBo As ComboBox, ByVal Ft As String)
+    Public Sub 載入員工資料comb(ByVal Comb As ComboBox, ByVal Ft As String)
         Dim sqlx As String
         If Ft <> "" Then
             sqlx = "Select DISTINCT EL17A2  From EL17,EL17A Where (EL17.EL171 like '" + Replace(Ft, "'", "''") + "%' ) And  (EL17A13 is null Or EL17A13 ='' )  AND  (EL17.EL170=EL17A.EL17A0) Order By EL17A.EL17A2"
@@ -134,7 +134,7 @@ Module CustomerFactory
             sqlx = "Select EL17A2 From EL17A WHERE ((EL17A13 is null Or EL17A13 ='' ) ) Order By EL17A.EL17A2"
         End If
 
-        listBo.Items.Clear()
+        Comb.Items.Clear()
         Try
             If SqlVerFlag Then
                 Using sqlconn As New SqlClient.SqlConnection(PwsSourceString)
@@ -144,7 +144,7 @@ Module CustomerFactory
                     Dim mmSqlDr As SqlClient.SqlDataReader = mmSqlComm.ExecuteReader()
                     While mmSqlDr.Read
                         If NoNull(mmSqlDr.Item("EL17A2")) <> "" Then
-                            listBo.Items.Add(NoNull(mmSqlDr.Item("EL17A2")))
+                            Comb.Items.Add(NoNull(mmSqlDr.Item("EL17A2")))
                         End If
                     End While
                     sqlconn.Close()
@@ -153,18 +153,18 @@ Module CustomerFactory
 
             Else
 
-                Dim Conn As New OleDb.OleDbConnectionStringBuilder
+                Dim Builder As New OleDb.OleDbConnectionStringBuilder
                 Dim oleComm As OleDb.OleDbCommand
                 Dim oleDr As OleDb.OleDbDataReader
-                Conn.Provider = "Microsoft.Jet.OLEDB.4.0"
-                Conn.DataSource = PwsSourceString
-                Using oleConn As New OleDb.OleDbConnection(Conn.ConnectionString)
+                Builder.Provider = "Microsoft.Jet.OLEDB.4.0"
+                Builder.DataSource = PwsSourceString
+                Using oleConn As New OleDb.OleDbConnection(Builder.ConnectionString)
                     oleConn.Open()
                     oleComm = New OleDb.OleDbCommand(sqlx, oleConn)
                     oleDr = oleComm.ExecuteReader
                     While oleDr.Read
                         If NoNull(oleDr.Item("EL17A2")) <> "" Then
-                            listBo.Items.Add(NoNull(oleDr.Item("EL17A2")))
+                            Comb.Items.Add(NoNull(oleDr.Item("EL17A2")))
                         End If
                     End While
                     oleConn.Close()

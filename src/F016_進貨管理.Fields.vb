@@ -72,7 +72,7 @@ Partial Class F016_進貨管理
     ''' </summary>
     Dim MyId As String
     Dim OldID As String
-    Dim MainDateAdapter As SqlDataAdapter
+    Dim MainDataAdapter As SqlDataAdapter
     Dim DetilAdapter As SqlDataAdapter
     ''' <summary>
     ''' A SqlCommandBuilder generates the insert, update and delete commands for its paired adapter

@@ -39,8 +39,8 @@ Partial Class F016_進貨管理
         Me.ComboBox1.Text = "進貨單號"
         Me.DateTimePicker1.Value = DateSerial(Today.Year, Today.Month, 1)
         Me.DateTimePicker2.Value = DateSerial(Today.Year, Today.Month + 1, 0)
-        MainDateAdapter = 建立Adapter("SELECT * FROM " & MyTableName & " WHERE " & MyIDFieldName & "=@p0", TelverelConn, "")
-        MainBS = 建立記錄來源(MainDateAdapter, MyTableName)
+        MainDataAdapter = 建立Adapter("SELECT * FROM " & MyTableName & " WHERE " & MyIDFieldName & "=@p0", TelverelConn, "")
+        MainBS = 建立記錄來源(MainDataAdapter, MyTableName)
         Ds = MainBS.DataSource
         DetilAdapter = 建立Adapter("SELECT * FROM " & DetialTableName & " WHERE " & MyIDFieldName & "=@p0 ORDER BY " & DetialIDFieldName, TelverelConn, "")
         DetilAdapter.Fill(Ds, DetialTableName)
@@ -74,7 +74,7 @@ Partial Class F016_進貨管理
         beEdit = False
         SetTextBox()
         dtDetails.Clear()
-        If Not 載入記錄(MainDateAdapter, MainBS, ID, Me.dgListGrid, Me.BindingNavigator1, MyIDFieldName) Then MyId = ""     '找不到時沒有目前的記錄
+        If Not 載入記錄(MainDataAdapter, MainBS, ID, Me.dgListGrid, Me.BindingNavigator1, MyIDFieldName) Then MyId = ""     '找不到時沒有目前的記錄
         DetilAdapter.SelectCommand.Parameters("@p0").Value = ID
         DetilAdapter.Fill(dtDetails)
         Me.labSumTtotal.Text = 明細合計()
@@ -144,7 +144,7 @@ Partial Class F016_進貨管理
             ItemNo += 1
             Row(DetialIDFieldName) = ItemNo
         Next
-        If Not 更新資料(MainDateAdapter, Ds.Tables(MyTableName), DetilAdapter, dtDetails) Then 補空白明細(dtDetails) : Exit Sub
+        If Not 更新資料(MainDataAdapter, Ds.Tables(MyTableName), DetilAdapter, dtDetails) Then 補空白明細(dtDetails) : Exit Sub
         重新整理()
         顯示記錄(Me.txtID.Text)
     End Sub
@@ -156,7 +156,7 @@ Partial Class F016_進貨管理
     End Sub
 
     Private Sub bnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnDelete.Click
-        If 刪除記錄(MainBS, MyId, DetilAdapter, dtDetails, MainDateAdapter, Ds.Tables(MyTableName)) Then
+        If 刪除記錄(MainBS, MyId, DetilAdapter, dtDetails, MainDataAdapter, Ds.Tables(MyTableName)) Then
             重新整理()
             顯示記錄(清單移動(Me.dgListGrid, 2, MyIDFieldName))
         End If

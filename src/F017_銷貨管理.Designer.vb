@@ -129,7 +129,7 @@ Partial Public Class F017_銷貨管理
     Dim OldID As String
 
     ''建立dataAdapter
-    Dim MainDateAdapter As SqlClient.SqlDataAdapter
+    Dim MainDataAdapter As SqlClient.SqlDataAdapter
     Dim DetilAdapter As SqlClient.SqlDataAdapter
 
     ''建立各datatable 所用的 sqlcommandbuilder

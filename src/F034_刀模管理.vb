@@ -37,7 +37,7 @@ Partial Public Class F034_刀模管理
         Me.bnApprov.Enabled = (Me.FStatus = "0") And (MyID <> Nothing) And (AllowEdit)
     End Sub
 
-    Private Sub frmBase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub F034_刀模管理_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The status is set before the first SetButtons call, so the form opens with browse-state
         ' buttons.
         Me.MyTableStatus = "0"
